@@ -22,8 +22,8 @@ Partial Public Class Form52
         isPic52 = True
         partIndex = 0 'only one part...
 
-        settings.initConstSettings(Me.settings)
-        settings.initVarSettings(Me.settings, Me.dC)
+        initConstSettings(Me.settings)
+        initVarSettings(Me.settings, Me.dC)
 
         Dim jj, ii As Int16
         Dim idx As Integer

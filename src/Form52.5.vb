@@ -10,11 +10,11 @@ Partial Public Class Form52
                 ' The value is clamped only to 1..FREFMAXMHZ. A value between 1 and FREFMINMHZ is
                 ' kept and stored but shown in bold red, so the user sees it is too low. For
                 ' example, if FREFMINMHZ were 10, then 5 stays 5 and turns red, while 0 becomes 1.
-                fRef = limit(parseDbl(Trim(RefTextBox.Text)), 1, FREFMAXMHZ(partIndex))
+                fRef = limit(parseDbl(Trim(RefTextBox.Text)), 1, dC.FREFMAXMHZ(partIndex))
             End If
-            .Text = stringRound(fRef, , True)
+            .Text = stringRound(fRef, 4, True)
             settings.FrefSysMHz = fRef
-            If fRef < FREFMINMHZ(partIndex) Then
+            If fRef < dC.FREFMINMHZ(partIndex) Then
                 .ForeColor = Color.Red
                 .Font = New Font(.Font, FontStyle.Bold)
             Else
@@ -74,11 +74,11 @@ Partial Public Class Form52
                 Else
                     ' The value is clamped to 1..FVCOMAXMHZ. Values below FVCOMINMHZ are kept but
                     ' shown in bold red.
-                    fVCO = limit(parseDbl(Trim(VCOTextBox.Text)), 1, FVCOMAXMHZ(partIndex))
+                    fVCO = limit(parseDbl(Trim(VCOTextBox.Text)), 1, dC.FVCOMAXMHZ(partIndex))
                 End If
-                .Text = stringRound(fVCO, , True)
+                .Text = stringRound(fVCO, 4, True)
                 settings.FvcoSysMHz = fVCO
-                If fVCO < FVCOMINMHZ(partIndex) Then
+                If fVCO < dC.FVCOMINMHZ(partIndex) Then
                     .ForeColor = Color.Red
                     .Font = New Font(.Font, FontStyle.Bold)
                 Else
@@ -511,8 +511,8 @@ Partial Public Class Form52
     ''' </summary>
     Private Function getCPIndex(ByRef itemText As String) As Byte
         Dim i As Byte
-        For i = 0 To CPList.Length - 1
-            If CPList(i) = itemText Then
+        For i = 0 To dC.CPList.Length - 1
+            If dC.CPList(i) = itemText Then
                 Exit For
             End If
         Next
@@ -524,7 +524,7 @@ Partial Public Class Form52
             .AutoRead = readPart
             ' The register value is clamped to the list range, so an unexpected CP value selects
             ' the first or last entry instead of setting an invalid index.
-            Dim index As Byte = Int(limit(.CP, 0, CPList.Length - 1))
+            Dim index As Byte = Int(limit(.CP, 0, dC.CPList.Length - 1))
             CPBox.SelectedIndex = index
         End With
     End Sub
@@ -572,7 +572,7 @@ Partial Public Class Form52
             .AutoRead = readPart
             ' The register value is used directly as an index into LKWINList, so it must stay
             ' within that list.
-            LKWINBox.Text = LKWINList(.LKWIN)
+            LKWINBox.Text = dC.LKWINList(.LKWIN)
         End With
     End Sub
 
@@ -593,7 +593,7 @@ Partial Public Class Form52
         With Regs6952
             .AutoRead = readPart
             ' The LKCT value is likewise used directly as an index into LKCTList.
-            LKCTBox.Text = LKCTList(.LKCT)
+            LKCTBox.Text = dC.LKCTList(.LKCT)
         End With
     End Sub
 

@@ -461,8 +461,10 @@ Partial Public Class Form52
             updateBWToolStrip()
         End With
     End Sub
+    Private g As Graphics
     Private Function justifyStr(ByVal srcStr As String, ByVal font As Font, ByVal pixSize As Integer, Optional ByVal center As Boolean = False) As String
         Dim numOfSpacesToPad As Single
+        Dim k As Single
         Dim templateStr As String = "  "
         Dim widthStr As Single 'width of srcStr in pixels
         Dim outStr As String

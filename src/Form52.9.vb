@@ -243,7 +243,7 @@ Partial Public Class Form52
             ' events are suspended (for example during a bulk load).
             If settings.R <> R Then
                 settings.R = R
-                If Not SuspendEvents Then updateOptBWToolStripTextBox()
+                If Not SuspendEvents Then updateOptBWToolStripTextBox(False)
             End If
         End If
         RDsgnBox.Text = Format(R, "#0")
