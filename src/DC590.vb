@@ -418,7 +418,7 @@ Public Class DC590
         readPostageEE = read590(ftHandlei, sendString, resString, recBytes, 2)
         If readPostageEE = FT_OK And (Not resString = "") Then
             If Left(resString, 1) = ChrW(&HFF) Then
-                EEString = "<unknown>"
+                EEString = "(unknown)"
                 sendString = ""
                 If recBytes < 510 Then
                     readPostageEE = read590(ftHandlei, sendString, resString, 510 - recBytes, 5)
@@ -432,7 +432,7 @@ Public Class DC590
             readPostageEE = FT_Purge(ftHandlei, 3)
             Thread.Sleep(1)
         ElseIf readPostageEE = FT_OK And resString = "" Then
-            EEString = "<unknown>"
+            EEString = "(unknown)"
         End If
     End Function
     ''' <summary>

@@ -213,7 +213,7 @@ Partial Public Class Form52
     ''' </summary>
     ''' <param name="sender">Object that is sender of call.</param>
     ''' <param name="e">EventArgs object of call.</param>
-    Private Function SuggestButton_Click(Optional ByVal sender As Object = Nothing, Optional ByVal e As EventArgs = Nothing, Optional ByVal doBW As Boolean = True) As Boolean
+    Private Function SuggestButton_Click(Optional ByVal sender As Object = Nothing, Optional ByVal e As EventArgs = Nothing, Optional ByVal doBW As Boolean = True) As Boolean Handles SuggestButton.Click
 #Region "Variable Declarations"
         'Variable Declarations
         Dim errMsg As String, fail As Boolean

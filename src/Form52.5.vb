@@ -287,7 +287,7 @@ Partial Public Class Form52
     ''' refreshed. This lets code set the box and the field without starting a chip write.
     ''' </summary>
     Private Sub BSTBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                      Optional ByVal writePart As Boolean = True)
+                                      Optional ByVal writePart As Boolean = True) Handles BSTBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -309,7 +309,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub FILTRBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                        Optional ByVal writePart As Boolean = True)
+                                        Optional ByVal writePart As Boolean = True) Handles FILTRBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -328,7 +328,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub FILTVBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                        Optional ByVal writePart As Boolean = True)
+                                        Optional ByVal writePart As Boolean = True) Handles FILTVBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -347,7 +347,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub PDREFPKBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                          Optional ByVal writePart As Boolean = True)
+                                          Optional ByVal writePart As Boolean = True) Handles PDREFPKBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -366,7 +366,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub PDVCOPKBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                          Optional ByVal writePart As Boolean = True)
+                                          Optional ByVal writePart As Boolean = True) Handles PDVCOPKBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -385,7 +385,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPWIDEBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                         Optional ByVal writePart As Boolean = True)
+                                         Optional ByVal writePart As Boolean = True) Handles CPWIDEBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -404,7 +404,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPRSTBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                        Optional ByVal writePart As Boolean = True)
+                                        Optional ByVal writePart As Boolean = True) Handles CPRSTBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             ' The charge-pump tooltip is cleared as soon as the box is unchecked, before the
@@ -431,7 +431,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPUPBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                       Optional ByVal writePart As Boolean = True)
+                                       Optional ByVal writePart As Boolean = True) Handles CPUPBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             If Not CPUPBox.Checked Then
@@ -453,7 +453,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPDNBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                       Optional ByVal writePart As Boolean = True)
+                                       Optional ByVal writePart As Boolean = True) Handles CPDNBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             If Not CPDNBox.Checked Then
@@ -475,7 +475,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPINVBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                        Optional ByVal writePart As Boolean = True)
+                                        Optional ByVal writePart As Boolean = True) Handles CPINVBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -494,7 +494,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPBox_SelectedIndexChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                           Optional ByVal writePart As Boolean = True)
+                                           Optional ByVal writePart As Boolean = True) Handles CPBox.SelectedIndexChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -530,7 +530,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub CPMIDBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                        Optional ByVal writePart As Boolean = True)
+                                        Optional ByVal writePart As Boolean = True) Handles CPMIDBox.CheckedChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             If Not CPMIDBox.Checked Then
@@ -555,7 +555,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub LKWINBox_SelectedIndexChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                              Optional ByVal writePart As Boolean = True)
+                                              Optional ByVal writePart As Boolean = True) Handles LKWINBox.SelectedIndexChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -577,7 +577,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub LKCTBox_SelectedIndexChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                            Optional ByVal writePart As Boolean = True)
+                                            Optional ByVal writePart As Boolean = True) Handles LKCTBox.SelectedIndexChanged
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
@@ -598,7 +598,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub statRegBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                          Optional ByVal senderIndex As Short = 0, Optional ByVal writePart As Boolean = True)
+                                          Optional ByVal senderIndex As Short = 0, Optional ByVal writePart As Boolean = True) Handles stat0Box.CheckedChanged, stat1Box.CheckedChanged, stat2Box.CheckedChanged, stat3Box.CheckedChanged, stat4Box.CheckedChanged, stat5Box.CheckedChanged, stat6Box.CheckedChanged
         If SuspendEvents Then Exit Sub
         Dim s As String
         ' When sender is Nothing, the senderIndex argument is used as given. When there is a
@@ -630,7 +630,7 @@ Partial Public Class Form52
     End Sub
 
     Private Sub xBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing,
-                                    Optional ByVal senderIndex As Short = 0, Optional ByVal writePart As Boolean = True)
+                                    Optional ByVal senderIndex As Short = 0, Optional ByVal writePart As Boolean = True) Handles x0Box.CheckedChanged, x1Box.CheckedChanged, x2Box.CheckedChanged, x3Box.CheckedChanged, x4Box.CheckedChanged, x5Box.CheckedChanged, x6Box.CheckedChanged, x7Box.CheckedChanged
         If SuspendEvents Then Exit Sub
         Dim s As String
         If sender IsNot Nothing Then

@@ -41,7 +41,7 @@ Partial Public Class Form52
         End With
     End Sub
 
-    Private Sub RAOBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True)
+    Private Sub RAOBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True) Handles RAOBox.CheckedChanged
 
         If SuspendEvents Then Exit Sub
         With Regs6952
@@ -73,7 +73,7 @@ Partial Public Class Form52
         End With
     End Sub
 
-    Private Sub PDALLBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True)
+    Private Sub PDALLBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True) Handles PDALLBox.CheckedChanged
 
         If SuspendEvents Then Exit Sub
 
@@ -105,7 +105,7 @@ Partial Public Class Form52
 
     End Sub
 
-    Private Sub PDPLLBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True)
+    Private Sub PDPLLBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True) Handles PDPLLBox.CheckedChanged
 
         If SuspendEvents Then Exit Sub
         Dim temp As Boolean = PDPLLBox.Checked
@@ -147,7 +147,7 @@ Partial Public Class Form52
         settings.is53SysMode = settings.is52 And temp
     End Sub
 
-    Private Sub TEMPOBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True)
+    Private Sub TEMPOBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True) Handles TEMPOBox.CheckedChanged
 
         If SuspendEvents Then Exit Sub
 
@@ -176,7 +176,7 @@ Partial Public Class Form52
 
     End Sub
 
-    Private Sub PORBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True)
+    Private Sub PORBox_CheckedChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal writePart As Boolean = True) Handles PORBox.CheckedChanged
 
         If SuspendEvents Then Exit Sub
 
@@ -709,7 +709,7 @@ Partial Public Class Form52
         updateAllLoopBoxes(True)
     End Sub
 
-    Private Sub RefreshStatButton_Click(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal readPart As Boolean = True)
+    Private Sub RefreshStatButton_Click(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing, Optional ByVal readPart As Boolean = True) Handles RefreshStatButton.Click
 
         ' The flag skips calls made while boxes are being filled, and it stops this method from
         ' re-entering itself through those boxes.
@@ -868,7 +868,7 @@ Partial Public Class Form52
 
     End Sub
 
-    Public Sub OpenFileDialog1_FileOk(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.ComponentModel.CancelEventArgs = Nothing, Optional ByVal fileNameStr As String = "")
+    Public Sub OpenFileDialog1_FileOk(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.ComponentModel.CancelEventArgs = Nothing, Optional ByVal fileNameStr As String = "") Handles OpenFileDialog1.FileOk
 
         ' A non-empty fileNameStr lets this be called directly, without the dialog, to load that
         ' file.

@@ -171,7 +171,7 @@ Partial Public Class Form52
         End If
 
     End Sub
-    Private Sub oscChart_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub oscChart_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles oscChart.MouseDoubleClick
         Dim iSweeps As New Integer
 
         With oscChart.ChartAreas(0)

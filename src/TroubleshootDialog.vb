@@ -375,6 +375,8 @@ Public Class TroubleshootDialog
             ElseIf Not fillText(msgStr, lockBoxes, 2, .LOCK = 1) Then
                 goodLK = False
             End If
+            LKWIN = (.LKWIN = dC.bestLKWINintIndex(dS.CalcFpfdMHz))
+            msgStr(1, 1) &= dC.LKWINList(dC.bestLKWINintIndex(dS.CalcFpfdMHz))
             If Not fillText(msgStr, lockBoxes, 1, LKWIN) Then
                 goodLK = False
             End If
