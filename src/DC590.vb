@@ -402,7 +402,7 @@ Public Class DC590
     End Sub
     ''' <summary>
     ''' Sends "I" and waits for at least 50 bytes. If the reply starts with character &amp;HFF,
-    ''' EEString becomes "&lt;unknown&gt;" and the rest of the reply is drained up to 510 bytes in
+    ''' EEString becomes "(unknown)" and the rest of the reply is drained up to 510 bytes in
     ''' total. For example, 50 bytes received means 460 more are requested. Otherwise EEString is
     ''' the first comma field. If the read fails, EEString is left unchanged.
     ''' </summary>

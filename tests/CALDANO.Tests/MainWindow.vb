@@ -1,0 +1,77 @@
+Imports System.Threading
+' Creates the program's main window as the program does (Form52's default instance) on one UI
+' thread for all window tests, and presses OK on every dialog it opens, as a user would.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+Public Module MainWindow
+    Private uiThread As Thread
+    Public Form As CALDANO.Form52
+    Public StartStatus As String
+    ''' <summary>Text of each dialog box that was answered, oldest first.</summary>
+    Public ReadOnly Answered As New List(Of String)
+    ''' <summary>Set by a test to act in a dialog before it is answered.</summary>
+    Public OnDialog As Action(Of Form)
+
+    Public Sub Run(ByVal action As Action)
+        If uiThread Is Nothing Then Start()
+        Dim err As Exception = Nothing
+        Form.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            err = ex
+                        End Try
+                    End Sub)
+        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
+    ''' <summary>Brings the control's tab pages to the front and clicks it, as a user would.</summary>
+    Public Sub Click(ByVal b As Button)
+        Dim p As Control = b.Parent
+        While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+            p = p.Parent
+        End While
+        b.PerformClick()
+    End Sub
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        uiThread = New Thread(
+            Sub()
+                Dim t As New Windows.Forms.Timer With {.Interval = 300}
+                AddHandler t.Tick, AddressOf Answer
+                t.Start()
+                Form = CALDANO.My.MyProject.Forms.Form52
+                StartStatus = Form.ToolStripStatusText.Text
+                Form.Show()
+                ready.Set()
+                Application.Run(Form)
+            End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.Modal Then
+                ' Mono's message box draws its text itself and keeps it in this field.
+                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Answered.Add(String.Join(" ", f.Text, TextOf(f), If(fi Is Nothing, "", fi.GetValue(f))).Replace(vbCr, " ").Replace(vbLf, " "))
+                If OnDialog IsNot Nothing Then OnDialog(f)
+                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Function TextOf(ByVal c As Control) As String
+        Dim s As String = ""
+        For Each child As Control In c.Controls
+            s &= child.Text & " " & TextOf(child)
+        Next
+        Return s
+    End Function
+
+End Module
