@@ -231,7 +231,7 @@ Partial Public Class Form52
         Dim S2 As String = ""
         Dim Fref As Decimal, FpfdMHz As Decimal
         Dim normalFont As New Font(RefTextBox.Font, FontStyle.Regular)
-        Dim boldFont As New Font(RefTextBox.Font, FontStyle.Regular)
+        Dim boldFont As New Font(RefTextBox.Font, FontStyle.Bold)
         Dim FvcoMHz As Decimal, mult As Decimal
         Dim r As UInt32, n As UInt32, R2 As Integer
         Dim outOfBounds As Boolean

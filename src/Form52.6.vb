@@ -328,7 +328,7 @@ Partial Public Class Form52
 
         End With
 
-        For i As Byte = 0 To 0
+        For i As Byte = 0 To partMenuBoxes.Count - 1
 
             partMenuBoxes(i).Checked = (i = partIndex)
         Next

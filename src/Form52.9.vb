@@ -26,7 +26,7 @@ Partial Public Class Form52
                         DDly = limit(DDly, 0.0, 8190.0)
                         .Text = stringRound(DDly, 3)
                     Case 1
-                        limit(DDly, 0.0, 8190.0)
+                        DDly = limit(DDly, 0.0, 8190.0)
                         .Text = stringRound(DDly, 3)
                 End Select
                 settings.DDELTarg(index) = DDly
@@ -146,13 +146,13 @@ Partial Public Class Form52
                     ' The item list is rebuilt only when it no longer matches the list for the
                     ' current output type. Rebuilding clears the selection, so the old index is
                     ' carried over where it still fits.
-                    If .Items(0) <> dC.DSGNSYNCLIST0(0) Or (.Items.Count <> dC.DSGNSYNCLIST0(0).Length) Then
+                    If .Items(0) <> dC.DSGNSYNCLIST0(0) Or (.Items.Count <> dC.DSGNSYNCLIST0.Length) Then
                         update = True
                         .Enabled = True
                         NewList = dC.DSGNSYNCLIST0
                     End If
                 Case 1
-                    If .Items(0) <> dC.DSGNSYNCLIST1(0) Or (.Items.Count <> dC.DSGNSYNCLIST1(0).Length) Then
+                    If .Items(0) <> dC.DSGNSYNCLIST1(0) Or (.Items.Count <> dC.DSGNSYNCLIST1.Length) Then
                         update = True
                         .Enabled = True
                         NewList = dC.DSGNSYNCLIST1

@@ -589,7 +589,7 @@ Public Class OutputStrip
     ''' <remarks>This routine calculates the divider output frequency and delay.</remarks>
     Public Sub updateFoutBox(ByVal getDivVals As Boolean)
         Dim boxStr As String = ""
-        Dim RegBoldFont As New Font(DDELBox.Font, FontStyle.Regular)
+        Dim RegBoldFont As New Font(DDELBox.Font, FontStyle.Bold)
         Dim RegNormFont As New Font(DDELBox.Font, FontStyle.Regular)
         Dim PartIndex As Int16 = myForm52.settings.PartIndex
         Dim ADELRngE As Boolean = False
