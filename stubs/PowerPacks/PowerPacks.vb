@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks, which is not to be had on this machine.
 ' Written from CALDANO's own calls only: the shapes of the output strips and the block diagram
-' (ShapeContainer, LineShape, RectangleShape, OvalShape) and Printing.PrintForm, which draws the
-' window into a bitmap and prints or previews it through a PrintDocument.
+' (ShapeContainer, LineShape, RectangleShape, OvalShape) and Printing.PrintForm, which copies the
+' window from the screen and prints or previews it through a PrintDocument.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
@@ -161,7 +161,6 @@ Namespace Printing
 
         Public Enum PrintOption
             ClientAreaOnly = 1
-            FullWindow = 2
         End Enum
 
         Public Property DocumentName As String = "document"
@@ -175,25 +174,12 @@ Namespace Printing
         End Sub
 
         Public Sub Print(ByVal printForm As Form, ByVal printFormOption As PrintOption)
-            Dim image As Bitmap
-            If printFormOption = PrintOption.FullWindow Then
-                image = New Bitmap(printForm.Width, printForm.Height)
-                printForm.DrawToBitmap(image, New Rectangle(0, 0, printForm.Width, printForm.Height))
-            Else
-                image = New Bitmap(printForm.ClientSize.Width, printForm.ClientSize.Height)
-                Using g As Graphics = Graphics.FromImage(image)
-                    Dim origin As Point = printForm.PointToScreen(Point.Empty)
-                    For i As Integer = printForm.Controls.Count - 1 To 0 Step -1
-                        Dim c As Control = printForm.Controls(i)
-                        If c.Visible AndAlso c.Width > 0 AndAlso c.Height > 0 Then
-                            Using part As New Bitmap(c.Width, c.Height)
-                                c.DrawToBitmap(part, New Rectangle(0, 0, c.Width, c.Height))
-                                g.DrawImage(part, c.Location)
-                            End Using
-                        End If
-                    Next
-                End Using
-            End If
+            ' The window's client area as it is on the screen (Mono's DrawToBitmap leaves out child controls).
+            Application.DoEvents() ' lets the controls repaint where a dialog has just closed
+            Dim image As New Bitmap(printForm.ClientSize.Width, printForm.ClientSize.Height)
+            Using g As Graphics = Graphics.FromImage(image)
+                g.CopyFromScreen(printForm.PointToScreen(Point.Empty), Point.Empty, image.Size)
+            End Using
             Using doc As New PrintDocument()
                 doc.DocumentName = DocumentName
                 If PrinterSettings IsNot Nothing Then doc.PrinterSettings = PrinterSettings
