@@ -33,7 +33,7 @@ Public Class LoopAndMenuTests
 
     <Fact>
     Public Sub LoadSettingsRestoresASavedFile()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "caldano-load.set")
+        Dim file As String = Temp("caldano-load.set")
         Dim r As UInteger
         Run(Sub()
                 Form.settings.R = 7

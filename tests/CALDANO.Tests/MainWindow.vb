@@ -34,6 +34,14 @@ Public Module MainWindow
         b.PerformClick()
     End Sub
 
+    ''' <summary>A fresh path in a folder of the tests' own: Mono's file dialog can deadlock when
+    ''' closed while it makes thumbnails of the images in a crowded folder.</summary>
+    Public Function Temp(ByVal name As String) As String
+        Dim f As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "caldano-files")).FullName, name)
+        IO.File.Delete(f)
+        Return f
+    End Function
+
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(
