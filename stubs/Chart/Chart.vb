@@ -357,16 +357,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Property
     End Class
 
-    Public Class CustomLabelsCollection
-        Inherits Collection(Of CustomLabel)
+    ' A collection whose changes repaint the charts.
+    Public Class RepaintingCollection(Of T)
+        Inherits Collection(Of T)
 
-        Public Overloads Function Add(fromPosition As Double, toPosition As Double, text As String) As CustomLabel
-            Dim c As New CustomLabel With {.FromPos = fromPosition, .ToPos = toPosition, .Text = text}
-            Add(c)
-            Return c
-        End Function
-
-        Protected Overrides Sub InsertItem(index As Integer, item As CustomLabel)
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
             MyBase.InsertItem(index, item)
             Chart.Touch()
         End Sub
@@ -377,8 +372,18 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
     End Class
 
+    Public Class CustomLabelsCollection
+        Inherits RepaintingCollection(Of CustomLabel)
+
+        Public Overloads Function Add(fromPosition As Double, toPosition As Double, text As String) As CustomLabel
+            Dim c As New CustomLabel With {.FromPos = fromPosition, .ToPos = toPosition, .Text = text}
+            Add(c)
+            Return c
+        End Function
+    End Class
+
     Public Class DataPointCollection
-        Inherits Collection(Of DataPoint)
+        Inherits RepaintingCollection(Of DataPoint)
 
         Public Function AddXY(xValue As Double, yValue As Double) As Integer
             Add(New DataPoint(xValue, {yValue}))
@@ -402,16 +407,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Function FindMinByValue() As DataPoint
             Return Me.OrderBy(Function(p) p.YValues(0)).FirstOrDefault()
         End Function
-
-        Protected Overrides Sub InsertItem(index As Integer, item As DataPoint)
-            MyBase.InsertItem(index, item)
-            Chart.Touch()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            Chart.Touch()
-        End Sub
     End Class
 
     ' A rectangle in percent of its parent; Auto leaves the place to the chart.
