@@ -3,16 +3,6 @@ Imports System.Reflection
 ' Command-line load, System tab frequency and sync jobs, and the Loop design jobs, acting as a user does.
 Public Class DesignJobsTests
 
-    Private Shared Function Device() As CALDANO.OBDEREN6952
-        Dim d As New CALDANO.OBDEREN6952
-        d.readRegs(0, 56, False, False, False)
-        Return d
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Types text in a box and presses Enter.</summary>
     Private Shared Sub Enter(ByVal c As Control, ByVal text As String)
         c.Text = text

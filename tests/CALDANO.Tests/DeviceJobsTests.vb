@@ -11,18 +11,6 @@ Public Class DeviceJobsTests
         Run(Sub() Click(Form.RdAllSysButton))
     End Sub
 
-    Private Shared Function Device() As CALDANO.OBDEREN6952
-        Dim d As New CALDANO.OBDEREN6952
-        d.readRegs(0, 56, False, False, False)
-        d.AutoWrite = True
-        Return d
-    End Function
-
-    ' Raises a control's protected On... event method, as a key press or click does.
-    Private Shared Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     Private Shared Function Named(ByVal name As String) As Object
         Return Form.Controls.Find(name, True)(0)
     End Function

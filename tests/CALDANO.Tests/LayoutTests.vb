@@ -10,7 +10,7 @@ Public Class LayoutTests
         Dim kids = c.Controls.Cast(Of Control)().Where(Function(k) k.Visible AndAlso k.GetType().Name <> "ShapeContainer").ToList()
         For Each a In kids
             For Each b In kids.Skip(kids.IndexOf(a) + 1)
-                If a.Bounds.IntersectsWith(b.Bounds) AndAlso Not Meant.Contains(a.Name & " " & b.Name) Then found.Add(a.Name & " / " & b.Name)
+                If a.Bounds.IntersectsWith(b.Bounds) AndAlso Not Meant.Contains(a.Name & " " & b.Name) AndAlso Not Meant.Contains(b.Name & " " & a.Name) Then found.Add(a.Name & " / " & b.Name)
             Next
             If Not TypeOf c Is ScrollableControl OrElse Not CType(c, ScrollableControl).AutoScroll Then
                 If Not Rectangle.Inflate(c.ClientRectangle, 2, 2).Contains(a.Bounds) Then found.Add(a.Name & " outside " & c.Name)

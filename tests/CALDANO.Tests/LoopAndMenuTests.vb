@@ -24,8 +24,7 @@ Public Class LoopAndMenuTests
                 Click(Form.plotTimeButton)
                 Dim area = Form.oscChart.ChartAreas(0)
                 area.CursorX.SetCursorPosition(1.0)
-                GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                    Invoke(Form.oscChart, {New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0)})
+                Raise(Form.oscChart, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 10, 10, 0))
                 pos = area.CursorX.Position
             End Sub)
         Assert.True(Double.IsNaN(pos))

@@ -42,6 +42,19 @@ Public Module MainWindow
         Return f
     End Function
 
+    ''' <summary>The device as it is now, read by the program's own code; its setters write to it.</summary>
+    Public Function Device() As CALDANO.OBDEREN6952
+        Dim d As New CALDANO.OBDEREN6952
+        d.readRegs(0, 56, False, False, False)
+        d.AutoWrite = True
+        Return d
+    End Function
+
+    ''' <summary>Raises a control's protected On... event method, as a key press, click or focus change does.</summary>
+    Public Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(

@@ -1,10 +1,6 @@
 ' Noise, loop and time plots on the Loop design tab, and copying them, as a user does.
 Public Class PlotTests
 
-    Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
-    End Sub
-
     Private Shared Sub Type(ByVal box As TextBox, ByVal text As String)
         box.Text = text
         Raise(box, "OnLeave", EventArgs.Empty)

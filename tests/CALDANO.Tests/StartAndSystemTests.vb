@@ -1,12 +1,6 @@
 ' Start-up and the System tab's register jobs, on the main window over the device stand-in.
 Public Class StartAndSystemTests
 
-    Private Shared Function Device() As CALDANO.OBDEREN6952
-        Dim d As New CALDANO.OBDEREN6952
-        d.readRegs(0, 56, False, False, False)
-        Return d
-    End Function
-
     <Fact>
     Public Sub StartFindsBoardAndPart()
         Run(Sub() Form.Refresh())
