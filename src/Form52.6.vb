@@ -688,8 +688,18 @@ Partial Public Class Form52
 
     End Sub
 
+    ' The page that focus is in. Mono raises a page's Enter again each time focus moves inside
+    ' it, so only an Enter from outside the page re-reads its boxes and keeps what was typed.
+    Private enteredPage As TabPage
+
+    Private Sub TabPage_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SystemTabPage.Leave, RegisterTabPage.Leave
+        enteredPage = Nothing
+    End Sub
+
     Private Sub RegisterTabPag_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegisterTabPage.Enter
 
+        If enteredPage Is RegisterTabPage Then Exit Sub
+        enteredPage = RegisterTabPage
         RegisterTabPage.SuspendLayout()
         updateAllRegBoxes(True)
         RegisterTabPage.ResumeLayout(True)
@@ -698,6 +708,8 @@ Partial Public Class Form52
 
     Private Sub SystemTabPage_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SystemTabPage.Enter
 
+        If enteredPage Is SystemTabPage Then Exit Sub
+        enteredPage = SystemTabPage
         updateAllSysBoxes(True)
         ' The form is activated only when no form of the application is active.
         If Form.ActiveForm Is Nothing Then

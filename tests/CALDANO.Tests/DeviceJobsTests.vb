@@ -31,12 +31,21 @@ Public Class DeviceJobsTests
 
     <Fact>
     Public Sub SystemWriteAllSendsTheBoxes()
+        Device().ND = 321
+        Dim shown As String = ""
         Run(Sub()
-                Click(Form.RdAllSysButton)
+                ' A switch to the tab re-reads the device. Mono raises the page's Enter again as
+                ' focus moves inside it, here to Write all after typing.
+                Form.MainTabControl.SelectedTab = Form.SystemTabPage
+                Raise(Form.SystemTabPage, "OnLeave", EventArgs.Empty)
+                Raise(Form.SystemTabPage, "OnEnter", EventArgs.Empty)
+                shown = Form.NTextBox.Text
                 Form.RTextBox.Text = "9"
                 Form.NTextBox.Text = "432"
+                Raise(Form.SystemTabPage, "OnEnter", EventArgs.Empty)
                 Click(Form.WrAllSysButton)
             End Sub)
+        Assert.Equal("321", shown)
         Assert.Equal(9, Device().RD)
         Assert.Equal(432, Device().ND)
     End Sub
@@ -96,10 +105,13 @@ Public Class DeviceJobsTests
         Run(Sub()
                 Form.HexButton.Checked = True
                 Click(Form.RdAllButton)
+                Raise(Form.RegisterTabPage, "OnEnter", EventArgs.Empty)
                 Dim v = {"h1A", "x2B", "0x3C", "&h4D"}
                 For i = 0 To 3
                     Form.regBoxes(48 + i).Text = v(i)
                 Next
+                ' Mono raises the page's Enter again as focus moves to Write all.
+                Raise(Form.RegisterTabPage, "OnEnter", EventArgs.Empty)
                 Click(Form.WrAllButton)
             End Sub)
         Dim d = Device()
