@@ -399,7 +399,8 @@ Partial Public Class Form52
             End If
         End With
     End Sub
-    Private Sub BWToolStripTextBox_KeyDown_Leave(ByVal sender As Object, ByVal e As Object) Handles BWToolStripTextBox.LostFocus, BWToolStripTextBox.KeyDown
+    ' Mono delivers Enter in the drop-down as a Click with plain EventArgs, with no KeyDown.
+    Private Sub BWToolStripTextBox_KeyDown_Leave(ByVal sender As Object, ByVal e As Object) Handles BWToolStripTextBox.LostFocus, BWToolStripTextBox.KeyDown, BWToolStripTextBox.Click
         Dim isKey As Boolean = False
 
         If SuspendEvents Then Exit Sub

@@ -487,8 +487,9 @@ Public Class OutputStrip
     End Sub
 
     ''' <summary>
-    ''' Event-driven call to set/read the M count. </summary>
-    Private Sub MTextBox_KeyDown_Leave(sender As Object, e As Object) Handles MToolStripTextBox.KeyDown, MToolStripTextBox.LostFocus
+    ''' Event-driven call to set/read the M count. Mono delivers Enter in the drop-down as a
+    ''' Click, with no KeyDown, and closes the drop-down; it then runs as a leave does.</summary>
+    Private Sub MTextBox_KeyDown_Leave(sender As Object, e As Object) Handles MToolStripTextBox.KeyDown, MToolStripTextBox.LostFocus, MToolStripTextBox.Click
         Dim hasKeyUpDn As Boolean = False
         Dim KeyUpDn As Int16 = 0
         If myForm52.SuspendEvents Or pSuspendEvents Then Exit Sub
@@ -618,12 +619,12 @@ Public Class OutputStrip
                 pFoutMHz = 0
                 pTdns = 0
             Else
+                ' Example: a 2500 MHz VCO with M = 4 gives 625 MHz.
+                pFoutMHz = pFvcoMHz / CDec(pM)
                 pTdns = dC.getTdpsFromIndex(.ADEL(pOutNum), pFoutMHz) / 1000
                 ' Digital delay adds to Td only when SRQEN is set and PDSRQ is 0. For example,
                 ' DDEL 31 with a VCO of 2500 MHz adds 500 * 31 / 2500 = 6.2 ns.
                 If selSRQEN Then pTdns += 500.0R * .DDEL(pOutNum) / pFvcoMHz
-                ' Example: a 2500 MHz VCO with M = 4 gives 625 MHz.
-                pFoutMHz = pFvcoMHz / CDec(pM)
                 ' If the ADEL index exceeds the maximum allowed for this output frequency, the box
                 ' turns red and shows "ADEL too Hi!" in place of Td.
                 If .ADEL(pOutNum) > dC.getMaxADELIndex(pFoutMHz) Then ADELRngE = True

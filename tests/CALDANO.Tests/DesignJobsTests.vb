@@ -158,8 +158,7 @@ Public Class DesignJobsTests
         Kept(Sub()
                  For t = 1 To 4
                      Form.filterTypeButtons(t - 1).Checked = True
-                     Form.BWToolStripTextBox.Text = "100"
-                     Raise(Form.BWToolStripTextBox.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                     EnterInDropDown(Form.BWToolStripTextBox, "100")
                      Enter(Form.R2DsgnBox, "47")
                      Enter(Form.C3DsgnBox, "1")
                      Click(Form.LoopDesignButton)

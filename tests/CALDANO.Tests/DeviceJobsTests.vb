@@ -64,7 +64,10 @@ Public Class DeviceJobsTests
 
     <Fact>
     Public Sub OutputStripWritesItsFields()
-        Dim s = Form.sysOutStrips(2), inv, srq As Boolean, fout As String = ""
+        Dim s = Form.sysOutStrips(2), inv, srq As Boolean, fout As String = "", typed As String = "", read As String = ""
+        ' Fvco 4000 MHz, so that M moves Fout enough to change Td.
+        Device().RD = 4
+        Device().ND = 160
         Run(Sub()
                 Click(Form.RdAllSysButton)
                 s.OINVBox.Checked = Not s.OINVBox.Checked
@@ -72,18 +75,21 @@ Public Class DeviceJobsTests
                 inv = s.OINVBox.Checked : srq = s.SRQENBox.Checked
                 s.DDELBox.Text = "100"
                 Raise(s.DDELBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                s.ADELBox.SelectedIndex = 1
+                s.ADELBox.SelectedIndex = 5
                 s.MODEToolStripMenuItem2.PerformClick()
-                s.MToolStripTextBox.Text = "12"
-                Raise(s.MToolStripTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                EnterInDropDown(s.MToolStripTextBox, "12")
+                typed = s.FoutBox.Text
+                Click(Form.RdAllSysButton)
+                read = s.FoutBox.Text
                 s.PDToolStripMenuItem2.PerformClick()
                 fout = s.FoutBox.Text
             End Sub)
         Dim d = Device()
-        Assert.Equal({-CInt(inv), -CInt(srq), 1, 2, 2}, {CInt(d.OINV(2)), d.SRQEN(2), d.ADEL(2), d.MODE(2), d.PD(2)})
+        Assert.Equal({-CInt(inv), -CInt(srq), 5, 2, 2}, {CInt(d.OINV(2)), d.SRQEN(2), d.ADEL(2), d.MODE(2), d.PD(2)})
         Assert.Equal(100, d.DDEL(2))
         Assert.Equal(12, New CALDANO.devConst().calcMDivVal(d.MP(2), d.MD(2)))
         Assert.Equal(s.FvcoMHz / 12, s.FoutMHz)
+        Assert.Equal(read, typed)
         Assert.StartsWith("PD", fout)
         Assert.Contains("Td ", fout)
     End Sub

@@ -55,6 +55,16 @@ Public Module MainWindow
         c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
+    ''' <summary>Types in a drop-down menu's text box and presses Enter there as Mono delivers it: the
+    ''' open drop-down turns Enter into the item's Click, with no KeyDown, and closes.</summary>
+    Public Sub EnterInDropDown(ByVal box As ToolStripTextBox, ByVal text As String)
+        CType(box.OwnerItem, ToolStripDropDownItem).ShowDropDown()
+        box.Text = text
+        Raise(box, "OnKeyDown", New KeyEventArgs(Keys.D0))
+        box.Select()
+        box.GetType().GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {Keys.Enter})
+    End Sub
+
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(
