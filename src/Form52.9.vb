@@ -236,7 +236,7 @@ Partial Public Class Form52
         If getSetting Then
             R = settings.R
         Else
-            R = toDec(RDsgnBox.Text)
+            R = toDec(RDsgnBox.Text, False)
             ' R is clamped to 1..1023. For example, "0" becomes 1 and "2000" becomes 1023.
             R = Int(limit(R, 1US, 1023US))
             ' The bandwidth tool strip is refreshed only when R actually changes, and never while
@@ -269,7 +269,7 @@ Partial Public Class Form52
         If getSetting Then
             N = settings.N
         Else
-            N = toDec(NDsgnBox.Text)
+            N = toDec(NDsgnBox.Text, False)
             ' N is clamped to 1..65535 and, unlike R, is written back even when unchanged.
             N = Int(limit(N, 1US, 65535US))
             settings.N = N
@@ -308,7 +308,7 @@ Partial Public Class Form52
                 ' The display always prefixes the divide with the same marker character, so it is
                 ' stripped before parsing. AndAlso keeps an empty box from indexing Chars(0).
                 If tmp.Length > 0 AndAlso tmp.Chars(0) = Chr(247) Then tmp = Mid(tmp, 2)
-                newMD = toDec(tmp)
+                newMD = toDec(tmp, False)
                 ' The divide is clamped to 1..4096 before the best divider pair is searched.
                 newMD = limit(newMD, 1US, 4096US)
                 ' The requested divide may not be reachable, so calcBestMDivs picks an MP/MD pair
@@ -509,7 +509,7 @@ Partial Public Class Form52
         If getSetting Then
             newDDEL = settings.DDEL(index)
         Else
-            newDDEL = toDec(DDELDsgnBoxes(index).Text)
+            newDDEL = toDec(DDELDsgnBoxes(index).Text, False)
             ' For example, 5000 is stored as 4095.
             newDDEL = Int(limit(newDDEL, 0US, 4095US))
             settings.DDEL(index) = newDDEL

@@ -148,6 +148,14 @@ Public Class DesignJobsTests
                  Enter(Form.NDsgnBox, "1")
                  Assert.Equal({1023UI, 1UI, 3UI}, {Form.settings.R, Form.settings.N, CUInt(Form.settings.CP)})
                  Assert.Equal(CDbl(Form.dC.CPList(3)), Form.settings.ICPmA)
+                 ' The boxes show decimal and take what they show.
+                 Enter(Form.RDsgnBox, "10")
+                 Enter(Form.NDsgnBox, "80")
+                 Enter(Form.MDsgnBoxes(1), "24")
+                 Enter(Form.DDELDsgnBoxes(1), "10")
+                 Assert.Equal({10UI, 80UI, 10UI}, {Form.settings.R, Form.settings.N, CUInt(Form.settings.DDEL(1))})
+                 Assert.Equal(80 * Form.settings.CalcFpfdMHz, Form.settings.CalcFvcoMHz)
+                 Assert.Equal(Chr(247) & "24", Form.MDsgnBoxes(1).Text)
              End Sub)
         Assert.Contains("Calculated Loop Bandwidth Too High!!!", String.Join("|", Answered.Skip(n)))
     End Sub
