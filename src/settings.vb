@@ -741,6 +741,7 @@ Public Module settings
 
             Catch ex As FileIO.MalformedLineException
                 MsgBox("Unable to read line " & ex.Message & ControlChars.NewLine & "Exiting ...")
+                loadNoiseData = True
             End Try
 
         Else

@@ -48,6 +48,24 @@ Public Class FileAndHelpTests
     End Sub
 
     <Fact>
+    Public Sub RefusedNoiseFileLeavesTheModelInUse()
+        Dim f As String = Temp("caldano-bad-noise.txt")
+        File.WriteAllLines(f, {"1000, -100", "10000, -120", """100000, -130"})
+        Dim plotted As New List(Of Double())
+        Run(Sub()
+                Form.VCONoiseButton.Checked = True
+                Form.OpenFileDialog2.FileName = f
+                For Each import In {False, True}
+                    If import Then Form.ImportVCONoiseToolStripMenuItem.PerformClick()
+                    Click(Form.PlotButton)
+                    plotted.Add(Form.plotChart1.Series(0).Points.Cast(Of Object).Select(Function(p) CDbl(p.YValues(0))).ToArray())
+                Next
+            End Sub)
+        Assert.Contains(Answered, Function(t) t.Contains("Unable to read line"))
+        Assert.Equal(plotted(0), plotted(1))
+    End Sub
+
+    <Fact>
     Public Sub ExportNoiseWritesFrequencyAndLevelLines()
         Dim files As New List(Of String)
         Run(Sub()
