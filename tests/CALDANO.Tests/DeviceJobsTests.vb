@@ -95,6 +95,19 @@ Public Class DeviceJobsTests
     End Sub
 
     <Fact>
+    Public Sub AlertBalloonTellsOfAForcedChargePump()
+        Dim tip As String = ""
+        Run(Sub()
+                Form.CPUPBox.Checked = True
+                Form.RTextBox.Text = "5"
+                Raise(Form.RTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                ' Mono's balloon keeps the text it shows in this window.
+                tip = CType(GetType(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form.ToolTipCPActive), Control).Text
+            End Sub)
+        Assert.Contains("CPUP", tip)
+    End Sub
+
+    <Fact>
     Public Sub RegisterTabReadAll()
         Device().regs(48) = &H5A
         Dim t As String = ""
