@@ -122,8 +122,12 @@ Public Class FileAndHelpTests
             pdf = Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").FirstOrDefault(Function(x) x.LastWriteTime > start And x.Length > 0)
             If pdf IsNot Nothing Then Exit For
         Next
+        Assert.True(pdf IsNot Nothing, "no PDF in ~/PDF: the print test needs a CUPS PDF queue as default printer")
         Threading.Thread.Sleep(500)
-        Assert.Contains("/MediaBox [0 0 595 841]", File.ReadAllText(pdf.FullName, Text.Encoding.ASCII))
+        ' One page, portrait as chosen in Page setup, whatever the machine's paper size.
+        Dim boxes = Text.RegularExpressions.Regex.Matches(File.ReadAllText(pdf.FullName, Text.Encoding.ASCII), "/MediaBox \[0 0 (\d+) (\d+)\]")
+        Assert.Equal(1, boxes.Count)
+        Assert.True(CInt(boxes(0).Groups(1).Value) < CInt(boxes(0).Groups(2).Value))
         Assert.True(pdf.Length > 50000, pdf.Length.ToString())
     End Sub
 
