@@ -941,8 +941,23 @@ Public Module settings
             saveRegVals = True
         End If
     End Function
+    ''' <summary>
+    ''' A settings file may name only the types that a saved settingsClass holds, so reading one
+    ''' creates nothing else.
+    ''' </summary>
+    Private Class settingsBinder
+        Inherits Runtime.Serialization.SerializationBinder
+        Private ReadOnly allowed As Type() = {GetType(settingsClass), GetType(oscSettings), GetType(filtSettings), GetType(plotData),
+            GetType(Font), GetType(Color), GetType(FontStyle), GetType(GraphicsUnit), GetType(DataVisualization.Charting.ChartDashStyle)}
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            For Each t As Type In allowed
+                If t.FullName = typeName And t.Assembly.GetName().Name = New Reflection.AssemblyName(assemblyName).Name Then Return t
+            Next
+            Throw New Runtime.Serialization.SerializationException(typeName & " is not part of a settings file.")
+        End Function
+    End Class
     Public Sub loadSettingsFromFile(ByRef form As OpenFileDialog, ByRef settings As settingsClass, ByRef regs6952 As OBDEREN6952)
-        Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter 'declares a new BinaryFormatter instance
+        Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter With {.Binder = New settingsBinder} 'declares a new BinaryFormatter instance
         Dim s As FileStream = Nothing
         Dim i As Short
         Dim tmp As Integer

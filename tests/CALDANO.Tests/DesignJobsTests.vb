@@ -46,7 +46,26 @@ Public Class DesignJobsTests
             End Sub)
         Assert.Equal(9UI, r)
         Assert.Equal(123UI, CUInt(Device().ND))
+        ' A file that holds some other type is refused without creating it.
+        Dim other As String = Path.Combine(Path.GetTempPath(), "caldano-other.set")
+        Using s = IO.File.Create(other)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, New NotSettings)
+        End Using
+        Run(Sub()
+                Form.OpenFileDialog1_FileOk(, , other)
+                r = Form.settings.R
+            End Sub)
+        Assert.False(NotSettings.Made)
+        Assert.Equal(9UI, r)
+        Assert.Contains("Unable to open file for reading...", Answered.Last())
     End Sub
+
+    <Serializable> Public Class NotSettings
+        Public Shared Made As Boolean
+        <Runtime.Serialization.OnDeserialized> Private Sub Read(ByVal c As Runtime.Serialization.StreamingContext)
+            Made = True
+        End Sub
+    End Class
 
     <Fact>
     Public Sub FrefRecomputesFpfdFvcoAndOutputs()
