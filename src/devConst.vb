@@ -296,11 +296,12 @@ Public Class devConst
     Public Function getTdpsFromStr(ByRef TdStr As String) As UInt16
         Dim ustr As String
         Dim ui As UInt16
-        '"NN≈NNNn s" 
-        'left segment without the two last characters ( 'n s')
+        '"NN ≈ NNNN ps", as createADELlist makes it
+        'the segment after the approximation sign, without the last three characters (' ps')
         If TdStr.Length > 3 Then
             ustr = Left(TdStr, TdStr.Length - 3)
-            ui = CUShort(CDbl(Format(ustr, "")) / 1000)
+            ustr = ustr.Substring(ustr.IndexOf("≈") + 1)
+            ui = CUShort(CDbl(Format(ustr, "")))
             Return ui
         Else
             Return 0
@@ -364,7 +365,7 @@ Public Class devConst
         Dim bestval As Integer = 1000000000
         Dim delta As Integer
         ' The request is rounded to whole picoseconds before comparing.
-        Dim Td_psV = CInt(Td_ps + 0.5)
+        Dim Td_psV = CInt(Td_ps)
         If ADELUShortList(1) = 0 Then createADELlist()
         For ALT = 0 To ADELMAX
             delta = Math.Abs(ADELUShortList(ALT) - Td_psV)

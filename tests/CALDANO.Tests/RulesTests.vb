@@ -34,6 +34,7 @@ Public Class RulesTests
         Assert.Equal(" 0 ≈    0 ps", lst(0))
         Dim td As Double = 300
         Assert.Equal(CByte(18), dC.findBestADEL(td))
+        Assert.Equal(dC.getTdpsFromIndex(5), dC.getTdpsFromStr(lst(5)))
         Assert.Equal(CByte(0), dC.bestFILTRindex(20))
         Assert.Equal(CByte(1), dC.bestFILTRindex(19.9))
         Assert.Equal(CByte(0), dC.bestLKWINintIndex(10))
