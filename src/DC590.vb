@@ -367,6 +367,7 @@ Public Class DC590
         deviceInfo.SN = ""
         deviceInfo.EE = ""
         deviceInfo.found590 = False
+        deviceInfo.ftHandle = 0
         ' Preallocated 32-character buffer for the driver to write the description into.
         resString = StrDup(32, vbNullChar)
         errorCode = FT_ListDevicesDescription(deviceInfo.deviceNum, resString, FT_LIST_BY_INDEX Or FT_OPEN_BY_DESCRIPTION)
@@ -380,7 +381,7 @@ Public Class DC590
                 sendString = "i" & vbCr
                 ' The literal 50 is passed ByRef through a temporary, so the received count is
                 ' discarded.
-                errorCode = read590(deviceInfo.ftHandle, sendString, resString, 50, 1)
+                If errorCode = FT_OK Then errorCode = read590(deviceInfo.ftHandle, sendString, resString, 50, 1)
                 If errorCode = FT_OK And (Not resString = "") Then
                     farray = Split(resString, ",", 16)
                     If farray.Length < 6 Then
@@ -445,8 +446,7 @@ Public Class DC590
         Dim lngResponse As Integer
         Dim count As Integer
         Dim numberOfDevices As Short
-        ' Reused for every index. get590info resets SN, EE and found590, but ftHandle carries over
-        ' from the previous probe.
+        ' Reused for every index. get590info resets SN, EE, found590 and ftHandle.
         Dim foundEmUp As infoFTDI
         foundEmUp = New infoFTDI
         find590 = False
@@ -483,9 +483,10 @@ Public Class DC590
     End Function
     ''' <summary>
     ''' Returns an open handle, which the caller must release with close590. Returns -1 if no board
-    ''' is found or the "MSX" write fails, and -2 if the board cannot be opened even after one
-    ''' rescan. With communication disabled it returns FT_OK (0) without opening anything. Answering
-    ''' Yes in either dialog disables communication for later calls.
+    ''' is found, the selected serial is not attached, or the "MSX" write fails, and -2 if the
+    ''' board cannot be opened even after one rescan. With communication disabled it returns FT_OK
+    ''' (0) without opening anything. Answering Yes in either dialog disables communication for
+    ''' later calls.
     ''' </summary>
     Public Function open590(Optional ByVal showDialog As Boolean = True) As Integer
         Dim rCode, intHandle As Integer
@@ -494,7 +495,7 @@ Public Class DC590
             Exit Function
         End If
         If p590Devices = 0 Then find590()
-        If p590Devices = 0 Then
+        If p590Devices = 0 Or p590Pointer < 0 Then
             If showDialog Then
                 If MsgBox("Can't find DC590." & StrDup(2, vbCrLf) & _
                         "Disable Communication?", _

@@ -345,7 +345,7 @@ Public Class OBDEREN6952
 
     ''' <summary>
     ''' Loads the board's EEPROM contents into DC590 for EE590 to return. Returns 0 when comms are
-    ''' off, -1 when the port does not open, and -3 when closing reports an error.
+    ''' off, -1 when the port does not open, and -3 when the fetch or closing reports an error.
     ''' </summary>
     Public Function readEE(Optional showDialog As Boolean = True) As Int32
         If DC590.EnComm = False Then
@@ -363,7 +363,7 @@ Public Class OBDEREN6952
         dStatus = DC590.getPostageEE(handle)
         'all EEPROM data now postaged in arrays within DC590 class
 
-        dStatus = DC590.close590(handle)
+        dStatus = DC590.close590(handle) Or dStatus
         If dStatus <> 0 Then
             If showDialog Then
                 MsgBox(" COM Error reading from part." & StrDup(2, vbNewLine) & "Is the ribbon cable connected?")
@@ -472,10 +472,10 @@ Public Class OBDEREN6952
 
         End If
 
-        dStatus = DC590.close590(handle) 'close the serial port
+        dStatus = DC590.close590(handle) Or dStatus 'close the serial port
 
-        ' dStatus holds the result of close590 at this point. A length mismatch alone is also
-        ' enough to return -3 and leave pRegs untouched.
+        ' dStatus holds any error of the read, the EEPROM fetch or close590 at this point. A length
+        ' mismatch alone is also enough to return -3 and leave pRegs untouched.
         If dStatus <> 0 Or returnBytes <> numBytes Then
             If showDialog Then
                 MsgBox(" COM Error reading from part." & StrDup(2, vbNewLine) & "Is the ribbon cable connected?")
@@ -688,7 +688,7 @@ Public Class OBDEREN6952
 
             Dim tmp As Byte = getBits(pRegs(pAddr), 2, 0)
             pMsb = CByte(4 - (tmp And 4))
-            Return CByte(tmp And 3 Or (pMsb << 2))
+            Return CByte(tmp And 3 Or pMsb)
         End Get
         Set(value As Byte)
             'open/close communications in writeRegisters
@@ -2273,10 +2273,11 @@ Public Class OBDEREN6952
 
     ''' <summary>
     ''' True when the part ID in the board's EEPROM maps to an index whose PARTNUMS entry equals
-    ''' partCode. The index bound matches validPart, so the last PARTNUMS entry never matches.
+    ''' partCode. The index bound matches validPart, so the last PARTNUMS entry never matches; the
+    ''' index starts there, so an unknown ID, or comms off, matches nothing.
     ''' </summary>
     Public Function PartMatchesEE(ByVal partCode As Byte) As Boolean
-        Dim partIndex As Int16
+        Dim partIndex As Int16 = CShort(dC.PARTNUMS.Length - 1)
         Dim partID As String = searchEEpartID(addr590, partIndex)
         Return partIndex < dC.PARTNUMS.Length - 1 AndAlso dC.PARTNUMS(partIndex) = partCode
     End Function
@@ -2348,11 +2349,11 @@ Public Class OBDEREN6952
         mask = CByte(Not (mask << (msb - lsb + 1)))
         mask = CByte(Not (mask << lsb))
         destByte = CByte(destByte And mask)
-        ' The two shifts clear srcBits above msb, and the third moves it into place. With dest
-        ' 0xFF, src 2, msb 6, lsb 5: 0xFF And 0x9F is 0x9F, src becomes 0x40, and the result is
-        ' 0xDF.
-        srcBits = CByte(srcBits << (7 - msb))
-        srcBits = CByte(srcBits >> (7 - msb))
+        ' The two shifts clear srcBits above the field's width, and the third moves it into place.
+        ' With dest 0xFF, src 2, msb 6, lsb 5: 0xFF And 0x9F is 0x9F, src becomes 0x40, and the
+        ' result is 0xDF.
+        srcBits = CByte(srcBits << (7 - msb + lsb))
+        srcBits = CByte(srcBits >> (7 - msb + lsb))
         srcBits = CByte(srcBits << lsb)
         Dim returnByte As Byte = CByte(srcBits Or destByte)
         Return returnByte

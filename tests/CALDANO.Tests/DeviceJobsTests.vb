@@ -219,6 +219,10 @@ Public Class DeviceJobsTests
         Assert.Equal(0, d.readRegs(0, 56, False, False))
         Assert.True(d.PartMatchesEE(d.PART))
         Assert.False(d.PartMatchesEE(3))
+        ' A serial that is not attached: no board to open.
+        d.SN590 = "DEV00002"
+        Assert.Equal(-1, d.readRegs(0, 56, False, False))
+        d.SN590 = "DEV00001"
         For r As Byte = 1 To 55
             d.regs(r) = CByte(r * 3)
         Next

@@ -60,6 +60,12 @@ Public Class RulesTests
         Assert.Equal(1, CInt(r.OINV(2)))
         r.RD = 2000
         Assert.Equal(1023, r.RD)
+        ' A value wider than its field keeps to the field; IT reads back as written.
+        r.MODE(2) = 5
+        r.IT = 5
+        Assert.Equal({1, 0, 5}, {CInt(r.MODE(2)), CInt(r.SRQEN(2)), CInt(r.IT)})
+        ' With comms off no EEPROM ID is known, so no part code matches it.
+        Assert.False(r.PartMatchesEE(2))
     End Sub
 
 End Class
