@@ -681,7 +681,8 @@ Public Module settings
             pData.numSeries = 1
 
             Try
-                With New FileIO.TextFieldParser(form.FileName)
+                Using parser As New FileIO.TextFieldParser(form.FileName)
+                With parser
                     .CommentTokens = New String() {"#", "'", "/"}
                     .SetDelimiters(",", " ", vbTab)
                     .TrimWhiteSpace = True
@@ -738,6 +739,7 @@ Public Module settings
 
                     End If
                 End With
+                End Using
 
             Catch ex As FileIO.MalformedLineException
                 MsgBox("Unable to read line " & ex.Message & ControlChars.NewLine & "Exiting ...")
@@ -794,7 +796,7 @@ Public Module settings
                 End If
             Next
         End With
-
+        Return haveError
     End Function
     Private Function parseNoiseLine(ByRef lineFields() As String, ByRef pData As plotData, ByRef point As Integer) As Boolean
         Dim i, j As Short
@@ -829,7 +831,7 @@ Public Module settings
             If j >= 2 Then Exit For
         Next
 
-        If point > 1 AndAlso pData.xVals(0)(point) < pData.xVals(0)(point - 1) Then
+        If point > 0 AndAlso pData.xVals(0)(point) < pData.xVals(0)(point - 1) Then
             MsgBox("X-value not in increasing order at point " & Format(point, "") & ControlChars.NewLine & "Exiting ...")
             Return True
         End If
@@ -887,6 +889,7 @@ Public Module settings
 
             Catch ex As ArgumentException
                 MsgBox("Unable to write, " & ex.Message & ControlChars.NewLine & "Exiting ...")
+                saveNoiseData = True
             Finally
                 If Not sOut Is Nothing Then sOut.Close()
             End Try
@@ -934,6 +937,7 @@ Public Module settings
 
             Catch ex As ArgumentException
                 MsgBox("Unable to write, " & ex.Message & ControlChars.NewLine & "Exiting ...")
+                saveRegVals = True
             Finally
                 If Not sOut Is Nothing Then sOut.Close()
             End Try
