@@ -658,8 +658,8 @@ next1:
 
             ' FrefHz holds a dB level: the normalised floor plus 10·log10(Fpfd).
             FrefHz = .LmNorm + dB10(CDbl(.CalcFpfdMHz * 1000000))
-            ' The reference is lowered by 10·log10(R). Example: R = 4 gives 6.02 dB.
-            RdB20 = dB10(.R)
+            ' The reference is lowered by 20·log10(R). Example: R = 4 gives 12.04 dB.
+            RdB20 = dB20(.R)
 
             MvalDBsum = dB20(.N) - 2.2
             ' The model's floor becomes the power sum of the lowered reference floor and that PFD
@@ -2041,7 +2041,7 @@ next1:
             ' The 1e-21 added before each dB10 keeps the argument above zero, so a zero power
             ' never reaches Log10(0).
             Offset = 10 ^ -21
-            RdivDB = dB10(Rval)
+            RdivDB = dB20(Rval)
             FvcoHz = Fpfd / Nx.Re
 
             For MvalIndex = 0 To 10
@@ -2315,10 +2315,12 @@ next1:
         ''' Me becomes z1·z2/(z1 + z2). Example: two 100 Ω values give 50 Ω.
         ''' </summary>
         Public Sub parallel(ByVal value As complex)
-            ' 1/(1/z1 + 1/z2), the argument is inverted in place
-            value.invert()
+            ' 1/(1/z1 + 1/z2), the argument is left as it is
+            Dim inverse As New complex
+            inverse.copy(value)
+            inverse.invert()
             Me.invert()
-            Me.add(value)
+            Me.add(inverse)
             Me.invert()
         End Sub
 

@@ -51,6 +51,31 @@ Public Class PlotTests
     End Sub
 
     <Fact>
+    Public Sub TotalNoiseTakesTheReferenceAcrossRAndNAndEachFilterResistor()
+        Dim ref, atVco As Double, r, n As UInteger
+        Run(Sub()
+                With Form.settings
+                    Dim was = .R
+                    .R = 4
+                    r = .R : n = .N
+                    ref = CALDANO.plotting.plotRefNoise(Nothing, Form.settings, False).yVals(0)(0)
+                    atVco = CALDANO.plotting.plotTotalNoise(Nothing, Form.settings, False).yVals(12)(0)
+                    .R = was
+                End With
+            End Sub)
+        ' Well inside the loop bandwidth the reference reaches the VCO times N / R.
+        Assert.Equal(ref + 20 * Math.Log10(n / r), atVco, 1)
+        ' A pi filter of resistors: the 100 ohm zero resistor feeds (100 + 100) || 200 ohms, so
+        ' a quarter of its noise power.
+        Dim f As New CALDANO.plotting.filtFunc With {.piFunc = True, .numSecs = 4, .Rsec3 = 100}
+        For Each s In {f.sec1, f.sec2, f.sec3, f.sec4}
+            s.setNumCoeffs(0, 0, 0, 0, If(s Is f.sec4, 200, 100))
+            s.setDenomCoeffs(0, 0, 0, 0, 1)
+        Next
+        Assert.Equal(0.25, f.evalVn2(1000) / f.calcVn2fromR(100), 6)
+    End Sub
+
+    <Fact>
     Public Sub TimePlotCursorsFillTheReadOutBoxes()
         Dim boxes As String() = Nothing
         Run(Sub()
