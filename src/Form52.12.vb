@@ -438,7 +438,7 @@ Partial Public Class Form52
                 .CP = settings.CP      '.reg9.7 - 1<>Active global lock
                 .LKWIN = settings.LKWIN    '.reg9.6 - 1<> +-32 CLKIN cycle window for global lock indicator
                 ' Set BW control
-                .FILTR = settings.FILTR     '.reg1:4,1:3 - filter resistor
+                .FILTR = settings.FILTR     '.reg2:2 - filter resistor
                 ' Set N & R Divider
                 .ND = settings.N
                 .RD = settings.R

@@ -834,12 +834,11 @@ Partial Public Class Form52
         Select Case Regs6952.SYSCAS
             Case 0
                 SYSREFToolStrip.Text = "Normal SYSREF ►"
+                SYSREFToolStripLabel.Text = SYSCTComboBox.Text
             Case 1
                 SYSREFToolStrip.Text = "cascaded SYSREF ►"
                 SYSREFToolStripLabel.Text = ""
         End Select
-        ' The label always ends up showing the SYSCT combo text, in both SYSREF modes.
-        SYSREFToolStripLabel.Text = SYSCTComboBox.Text
     End Sub
 
     Private Sub SYSCTComboBox_SelectedIndexChanged(Optional ByVal sender As System.Object = Nothing, Optional ByVal e As System.EventArgs = Nothing) Handles SYSCTComboBox.SelectedIndexChanged

@@ -96,16 +96,16 @@ Public Class TroubleshootDialog
             dS.N = .ND
             dS.CalcAll()
         End With
+        ' The register read above changed the values behind the main form, so its system and
+        ' register boxes are redrawn.
+        Form52.updateAllSysBoxes(False)
+        Form52.updateAllRegBoxes(False)
         If Not freqPlanCheck(dS) Then Exit Sub
         If Not pdCheck() Then Exit Sub
         pllCheck()
         rfCheck()
         lockCheck(dS)
         vcoCheck(dS)
-        ' The register read above changed the values behind the main form, so its system and
-        ' register boxes are redrawn.
-        Form52.updateAllSysBoxes(False)
-        Form52.updateAllRegBoxes(False)
     End Sub
     ''' <summary>
     ''' Only the text is cleared. Color and font from the previous run remain until fillText
