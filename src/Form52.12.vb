@@ -12,6 +12,9 @@ Partial Public Class Form52
 
 #Region "Variables"
 
+    ' The bitmap last put on the clipboard; disposed once a new copy replaces it.
+    Private clipboardBitmap As Bitmap
+
 #End Region ' Variables
 
 #Region "PLL Details"
@@ -570,7 +573,8 @@ Partial Public Class Form52
     Private Sub CopyPlotMenuItem_Click(sender As Object, e As EventArgs) _
     Handles CopyPlotMenuItem.Click
         ' A GDI+ Bitmap made from a stream needs that stream open while the bitmap is in use, so
-        ' memStream must stay open at least until SetImage.
+        ' memStream must stay open at least until SetImage. Mono's clipboard keeps the bitmap itself,
+        ' so it is disposed only when the next copy replaces it.
         Dim memStream As New MemoryStream()
 
         Dim chartBound = LoopDesignSimTab.TabPages.Item(1).ClientRectangle
@@ -583,6 +587,8 @@ Partial Public Class Form52
         ' Put the image in the Clipboard.
         Clipboard.Clear()
         Clipboard.SetImage(bm)
+        If clipboardBitmap IsNot Nothing Then clipboardBitmap.Dispose()
+        clipboardBitmap = bm
     End Sub
 
     Private Sub CopyTimePlotMenuItem_Click(sender As Object, e As EventArgs) _
@@ -596,6 +602,8 @@ Partial Public Class Form52
         ' Put the image in the Clipboard.
         Clipboard.Clear()
         Clipboard.SetImage(bm)
+        If clipboardBitmap IsNot Nothing Then clipboardBitmap.Dispose()
+        clipboardBitmap = bm
 
     End Sub
 
