@@ -1,4 +1,0 @@
-Partial Public Class Form52
-    Inherits System.Windows.Forms.Form
-
-End Class
