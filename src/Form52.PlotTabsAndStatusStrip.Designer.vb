@@ -5,7 +5,6 @@ Imports System.Drawing.Text
 Imports System.Math
 Imports System.Drawing.Printing.PrintDocument
 Imports System.Text
-Imports CALDANO.OBDEREN6952CodeGen
 
 
 Partial Public Class Form52

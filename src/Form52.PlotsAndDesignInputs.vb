@@ -3,10 +3,6 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Drawing.Drawing2D
 Imports CALDANO.Settings
-Imports CALDANO.DeviceConstants
-Imports CALDANO.Globals
-Imports ObderenUsb
-Imports ObderenUsb.ObderenUsb
 
 Partial Public Class Form52
     Inherits System.Windows.Forms.Form

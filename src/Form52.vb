@@ -1,7 +1,4 @@
-Imports plotting.plotFuncs
 Imports System.Math
-Imports LTCUSBInterface.CALDANO
-Imports settings
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Form52
