@@ -75,13 +75,13 @@ Partial Public Class Form52
 
         Next
 
-        regVal = 12
+        regVal = devConst.FIRSTOPREG
         offsetVal = 0
 
         ' Eleven outputs of four registers each fill registers 12 to 55 (12 + 44 = 56), leaving
         ' regVal at 56. offsetVal is not reset per output, so ODRegPanel offsets run 0 to 43.
         ' regCounter restarts for each output, so all outputs share OPREGBITTEXT entries 0 to 31.
-        For jj = 0 To 10
+        For jj = 0 To devConst.MAXOUTPUT
             regCounter = 0
             For ii = 0 To 3
                 For idx = 0 To 7
@@ -95,7 +95,7 @@ Partial Public Class Form52
             Next
         Next
 
-        regVal = 56
+        regVal = devConst.ROLLREG
         offsetVal = 0
         regCounter = 0
 
@@ -109,7 +109,7 @@ Partial Public Class Form52
         createRegButtons(Me.Rd01Button, Nothing, RegPanel2, regVal, offsetVal, False)
 
         ' Fills all 57 boxes from the cached register values without talking to the part.
-        updateRegBox(0, 56, False)
+        updateRegBox(0, devConst.ROLLREG, False)
 
         Me.RegPanel1.ResumeLayout(False)
         Me.RegPanel2.ResumeLayout(False)
@@ -121,7 +121,7 @@ Partial Public Class Form52
         Me.RegisterTabPage.Update()
 
         Me.SysOutPanel.SuspendLayout()
-        For ii = 0 To 10
+        For ii = 0 To devConst.MAXOUTPUT
             ' One strip per output, OUT0 to OUT10, matching the eleven output register groups.
             Me.sysOutStrips.Add(createOutStrip(Me, SysOutPanel, Me.Regs6952, CByte(ii)))
         Next
@@ -177,7 +177,7 @@ Partial Public Class Form52
 
             .Clear()
             ' List index 0 to 10 is OUT0 to OUT10, 11 is VCO and 12 is Ref.
-            For ii = 0 To 10
+            For ii = 0 To devConst.MAXOUTPUT
                 .Add("OUT" & Format(ii))
             Next
             .Add("VCO")
@@ -209,15 +209,15 @@ Partial Public Class Form52
             ' The typed loop variable casts each item to ToolStripMenuItem, so this strip must
             ' hold only menu items.
             With mnuItem
-                CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).ShowCheckMargin = False
-                CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).ShowImageMargin = False
-                CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).Padding = Padding.Empty
-                CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).Margin = Padding.Empty
+                CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).ShowCheckMargin = False
+                CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).ShowImageMargin = False
+                CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).Padding = Padding.Empty
+                CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).Margin = Padding.Empty
                 ' Width is read while the drop-down is still auto-sized. AutoSize goes off before
                 ' the new width is set, because while it is on the width follows the items.
-                idx = CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).Width
-                CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).AutoSize = False
-                CType(CType(.DropDown, Object), System.Windows.Forms.ToolStripDropDownMenu).Width = idx - 18
+                idx = CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).Width
+                CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).AutoSize = False
+                CType(.DropDown, System.Windows.Forms.ToolStripDropDownMenu).Width = idx - 18
 
             End With
         Next
@@ -288,7 +288,7 @@ Partial Public Class Form52
         Me.PrintDocument1.DefaultPageSettings.Landscape = True
 
         ' PrintForm1 takes the same printer, margins and landscape setting as PrintDocument1.
-        Me.PrintForm1.PrinterSettings = CType(PrintDocument1.PrinterSettings, System.Drawing.Printing.PrinterSettings)
+        Me.PrintForm1.PrinterSettings = PrintDocument1.PrinterSettings
         Me.PrintForm1.PrinterSettings.DefaultPageSettings.Margins = Me.PrintDocument1.DefaultPageSettings.Margins
         Me.PrintForm1.PrinterSettings.DefaultPageSettings.Landscape = Me.PrintDocument1.DefaultPageSettings.Landscape
 
@@ -494,12 +494,12 @@ Partial Public Class Form52
     Public Sub updateAllRegBoxes(ByVal readPart As Boolean)
 
         If readPart Then
-            Me.Regs6952.readRegs(0, 56, False, True, False)
+            Me.Regs6952.readRegs(0, devConst.ROLLREG, False, True, False)
             updateCommBox()
         End If
 
         Call updatePartBox(False)
-        Call updateRegBox(0, 56, False)
+        Call updateRegBox(0, devConst.ROLLREG, False)
 
     End Sub
 
@@ -517,7 +517,7 @@ Partial Public Class Form52
         ' redraws, and only when the view really changes, so the registers are drawn once.
         If Me.HexButton.Checked And Not (Me.HexButton.Checked = Me.hexView) Then
             Me.hexView = Me.HexButton.Checked
-            Call updateRegBox(0, 56, False)
+            Call updateRegBox(0, devConst.ROLLREG, False)
         End If
 
     End Sub
@@ -528,7 +528,7 @@ Partial Public Class Form52
 
         If Me.DecButton.Checked And Me.DecButton.Checked = Me.hexView Then
             Me.hexView = Not (Me.DecButton.Checked)
-            Call updateRegBox(0, 56, False)
+            Call updateRegBox(0, devConst.ROLLREG, False)
         End If
 
     End Sub
@@ -542,7 +542,7 @@ Partial Public Class Form52
         BB014.Click, BB013.Click, BB005.Click, BB004.Click, BB003.Click, BB002.Click, _
         BB001.Click, BB000.Click, BB006.Click, BB007.Click
 
-        Dim bitIndex As Int16
+        Dim regIndex As Int16
         Dim bitPlace As Int16
         Dim byteVal As Byte
         Dim bitVal As Byte
@@ -554,12 +554,12 @@ Partial Public Class Form52
         bBox = CType(sender, System.Windows.Forms.TextBox)
         bName = bBox.Name
 
-        bitIndex = toDec(Mid(bName, 3, 2))
+        regIndex = toDec(Mid(bName, 3, 2))
         bitPlace = CInt(Val(Mid(bName, 5, 1)))
         bitVal = CByte(2 ^ bitPlace)
 
         ' Registers 0 and 56 cannot be changed here.
-        If bitIndex = 0 Or bitIndex = 56 Then Exit Sub
+        If regIndex = 0 Or regIndex = devConst.ROLLREG Then Exit Sub
 
         With Me.Regs6952
             reg6952 = Me.Regs6952
@@ -567,16 +567,16 @@ Partial Public Class Form52
             reg6952.AutoRead = False
             reg6952.AutoWrite = True
 
-            byteVal = reg6952.regs(bitIndex)
+            byteVal = reg6952.regs(regIndex)
             ' And 7 keeps the shift count within 0 to 7.
             Dim x As Byte = (byteVal >> (bitPlace And 7)) And &H1
             If x = 0 Then
-                reg6952.regs(bitIndex) = CByte(byteVal Or bitVal)
+                reg6952.regs(regIndex) = byteVal Or bitVal
             Else
-                reg6952.regs(bitIndex) = CByte(byteVal And Not bitVal)
+                reg6952.regs(regIndex) = byteVal And Not bitVal
             End If
 
-            Call updateRegBox(CByte(bitIndex), CByte(bitIndex), False)
+            Call updateRegBox(CByte(regIndex), CByte(regIndex), False)
         End With
     End Sub
 
@@ -595,7 +595,7 @@ Partial Public Class Form52
         Call updateRegBox(CByte(rdInd), CByte(rdInd), True)
 
         ' Reading register 56 also refreshes the part box.
-        If rdInd = 56 Then
+        If rdInd = devConst.ROLLREG Then
             Call updatePartBox(False)
         End If
 
@@ -681,8 +681,6 @@ Partial Public Class Form52
         Dim sLen As Int16
         Dim sPrePost As String
 
-        Dim toDecVal As Double
-
         hexval = Trim(hexval)
         sLen = Len(hexval)
 
@@ -722,8 +720,7 @@ Partial Public Class Form52
 
                 ' Val reads the leading number and ignores the rest. Floor rounds down, so "12.7"
                 ' gives 12 and "-0.5" gives -1.
-                toDecVal = Val(hexval)
-                toDec = CInt(Math.Floor(toDecVal))
+                toDec = CInt(Math.Floor(Val(hexval)))
 
             End If
 

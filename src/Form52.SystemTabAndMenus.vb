@@ -206,8 +206,7 @@ Partial Public Class Form52
 
         ' Tips are cleared by setting their text to "", so a popup with empty text is hidden
         ' instead of shown blank.
-        Dim x As String = ToolTipCPActive.GetToolTip(e.AssociatedControl)
-        If x = "" Then
+        If ToolTipCPActive.GetToolTip(e.AssociatedControl) = "" Then
             ToolTipCPActive.Hide(e.AssociatedControl)
         End If
     End Sub
@@ -254,8 +253,7 @@ Partial Public Class Form52
             'highest priorty is CPMid
             If CPMID = True Then
 
-                Dim temp As String = ToolTipCP.GetToolTip(CPMIDBox)
-                ToolTipCPActive.Show(temp, CPMIDBox, 20, -100, 5000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(CPMIDBox), CPMIDBox, 20, -100, 5000)
 
                 'give the tool tip time to show before next one comes up in a fraction of a second
                 If CPRST Or CPUP Or CPDN Or pdActive Then
@@ -265,9 +263,7 @@ Partial Public Class Form52
             End If
 
             If CPRST = True Then
-                Dim temp As String = ToolTipCP.GetToolTip(CPRSTBox)
-
-                ToolTipCPActive.Show(temp, CPRSTBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(CPRSTBox), CPRSTBox, 20, -85, 4000)
                 If CPUP Or CPDN Or pdActive Then
                     Thread.Sleep(400)
                 End If
@@ -276,8 +272,7 @@ Partial Public Class Form52
 
 
             If CPUP = True Then
-                Dim temp As String = ToolTipCP.GetToolTip(CPUPBox)
-                ToolTipCPActive.Show(temp, CPUPBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(CPUPBox), CPUPBox, 20, -85, 4000)
                 If CPDN Or pdActive Then
                     Thread.Sleep(400)
                 End If
@@ -286,9 +281,7 @@ Partial Public Class Form52
 
 
             If CPDN = True Then
-                Dim temp As String = ToolTipCP.GetToolTip(CPDNBox)
-
-                ToolTipCPActive.Show(temp, CPDNBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(CPDNBox), CPDNBox, 20, -85, 4000)
                 If pdActive Then
                     'give it some time for the tool tip to show up before the next one
                     Thread.Sleep(400)
@@ -297,8 +290,7 @@ Partial Public Class Form52
             End If
 
             If PLLOFF Or VCOOFF Then
-                Dim temp As String = ToolTipCP.GetToolTip(PowerGroupBox)
-                ToolTipCPActive.Show(temp, PowerGroupBox, 20, -85, 5000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(PowerGroupBox), PowerGroupBox, 20, -85, 5000)
             Else : ToolTipCPActive.SetToolTip(PowerGroupBox, "")
             End If
 
@@ -452,7 +444,7 @@ Partial Public Class Form52
         If readPart Then
             ' One read fills the cache. Every update call below passes False and works from that
             ' cache.
-            Regs6952.readRegs(0, 56, False, True, True)
+            Regs6952.readRegs(0, devConst.ROLLREG, False, True, True)
         End If
 
         updatePartBox(False)
@@ -483,7 +475,7 @@ Partial Public Class Form52
         updateSSRQBox(False, False)
 
         'reg O output options
-        For i As Short = 0 To 10
+        For i As Short = 0 To devConst.MAXOUTPUT
 
             ' sysOutStrips must hold at least 11 entries, 0 to 10.
             sysOutStrips(i).updateAllBoxes(False, False)
@@ -563,7 +555,7 @@ Partial Public Class Form52
 
         End With
 
-        For x As Short = 0 To 10
+        For x As Short = 0 To devConst.MAXOUTPUT
             sysOutStrips(x).updateAllBoxes(True, False)
         Next
 

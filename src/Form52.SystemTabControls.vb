@@ -136,7 +136,7 @@ Partial Public Class Form52
                 R = toDec(RTextBox.Text, False) + KeyUpDn
                 ' R is kept within 1..&H3FF (1..1023), so it is never zero and never wider than 10
                 ' bits.
-                R = Int(limit(R, 1US, &H3FFUS))
+                R = Int(limit(R, devConst.RMIN, devConst.RMAX))
                 .AutoWrite = commPart
                 .RD = R
                 If commPart Then
@@ -195,7 +195,7 @@ Partial Public Class Form52
                 .AutoRead = False
                 N = toDec(NTextBox.Text, False) + KeyUpDn
                 ' N is kept within 1..&HFFFF (1..65535).
-                N = Int(limit(N, 1US, &HFFFFUS))
+                N = Int(limit(N, devConst.NDMIN, devConst.NDMAX))
                 .AutoWrite = commPart
                 .ND = N
                 If commPart Then
@@ -219,7 +219,7 @@ Partial Public Class Form52
             FvcoMHz = settings.FvcoSysMHz
         End If
         ' All 11 output strips (0..10) get the same Fvco and recalculate their output boxes.
-        For i As UShort = 0 To 10
+        For i As UShort = 0 To devConst.MAXOUTPUT
             With sysOutStrips(i)
                 .FvcoMHz = FvcoMHz
                 .updateFoutBox(False)
@@ -232,7 +232,7 @@ Partial Public Class Form52
         Dim Fref As Decimal, FpfdMHz As Decimal
         Dim normalFont As New Font(RefTextBox.Font, FontStyle.Regular)
         Dim boldFont As New Font(RefTextBox.Font, FontStyle.Bold)
-        Dim FvcoMHz As Decimal, mult As Decimal
+        Dim FvcoMHz As Decimal
         Dim r As UInt32, n As UInt32, R2 As Integer
         Dim outOfBounds As Boolean
         Fref = parseDec(Trim(RefTextBox.Text))
@@ -254,8 +254,7 @@ Partial Public Class Form52
             ' = 1000 MHz.
             FpfdMHz = Fref / r
         End If
-        mult = n
-        FvcoMHz = FpfdMHz * mult
+        FvcoMHz = FpfdMHz * n
         With VCOTextBox
             ' Fvco is shown rounded to 4 digits.
             .Text = stringRound(FvcoMHz, 4, True, True, False)
@@ -272,7 +271,7 @@ Partial Public Class Form52
         FpfdTextBox.Text = selectUnits(FpfdMHz, 4, S2)
         FpfdLabel2.Text = S2
         ' Fpfd is flagged red outside 0.001..167 MHz.
-        If oobTest(CDbl(FpfdMHz), 0.001, 167.0) Or outOfBounds Then
+        If oobTest(CDbl(FpfdMHz), devConst.FPFDMINMHZ, devConst.FPFDMAXMHZ) Or outOfBounds Then
             FpfdTextBox.ForeColor = Color.Red
             FpfdTextBox.Font = boldFont
         Else
@@ -559,8 +558,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
-            Dim i As Byte = LKWINBox.SelectedIndex
-            .LKWIN = i
+            .LKWIN = LKWINBox.SelectedIndex
             If writePart Then
                 RefreshStatButton_Click(, , True)
             End If
@@ -581,8 +579,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         With Regs6952
             .AutoWrite = writePart
-            Dim i As Byte = LKCTBox.SelectedIndex
-            .LKCT = i
+            .LKCT = LKCTBox.SelectedIndex
             If writePart Then
                 RefreshStatButton_Click(, , True)
             End If
