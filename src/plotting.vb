@@ -20,32 +20,28 @@ Public Module plotting
     ''' 1e-21 first. Example: 2 gives 3.01.
     ''' </summary>
     Public Function dB10(ByVal value As Double) As Double
-        Dim result As Double = 10 * Log10(value)
-        Return result
+        Return 10 * Log10(value)
     End Function
 
     ''' <summary>
     ''' Inverse of dB10. Example: -150 gives 1e-15.
     ''' </summary>
     Public Function aLog10(ByVal value As Double) As Double
-        Dim result As Double = (10.0 ^ (value / 10.0))
-        Return result
+        Return (10.0 ^ (value / 10.0))
     End Function
 
     ''' <summary>
     ''' Inverse of dB20. Example: 6 gives about 1.995.
     ''' </summary>
     Public Function aLog20(ByVal value As Double) As Double
-        Dim result As Double = (10.0 ^ (value / 20.0))
-        Return result
+        Return (10.0 ^ (value / 20.0))
     End Function
 
     ''' <summary>
     ''' Adds two levels as powers. Example: -150 and -150 give -146.99.
     ''' </summary>
     Public Function sumPowDB(ByVal dB1 As Double, ByVal dB2 As Double) As Double
-        Dim result As Double = dB10(aLog10(dB1) + aLog10(dB2))
-        Return result
+        Return dB10(aLog10(dB1) + aLog10(dB2))
     End Function
 
 
@@ -205,12 +201,12 @@ Public Module plotting
         Dim plotData As New plotData
         Dim xFunc As New xFunc
         Dim filtFunc As New filtFunc
-        Dim Fpfd1millihz As Double
+        Dim FpfdHz As Double
         Dim KvcoHz As Double
         Dim CalcVCOLm As Double
         ' Outputs are series 0 to 10, series 11 holds VCO noise and series 12 reference noise,
         ' giving 13 series in all.
-        Const numPlotSeries As Short = 10
+        Const numPlotSeries As Short = devConst.MAXOUTPUT
         Dim Mvals(numPlotSeries) As Integer
         Dim VnsqSum(numPlotSeries) As Double
         Dim LmOutFloor(numPlotSeries) As Double
@@ -226,7 +222,7 @@ Public Module plotting
         plotFuncs.genLF2VCO_Func(filtFunc, settings.FiltParams(settings.FiltType), settings.CalcKvcoMHzV)
 
         With settings
-            Fpfd1millihz = .CalcFpfdMHz * 1000000
+            FpfdHz = .CalcFpfdMHz * 1000000
             KvcoHz = .CalcKvcoMHzV * 1000000.0#
             CalcVCOLm = .CalcVCOLm
 
@@ -253,7 +249,7 @@ Public Module plotting
             ' Only the is52 path models the loop. Otherwise the outputs carry VCO noise alone and
             ' series 12 keeps the raw reference curve, which initFreqPlot then hides.
             If .is52 Then
-                plotFuncs.genNoiseCloopPoints(plotData, complexA, filtFunc, complexB, .RAO, Mvals, .R, Fpfd1millihz, VnsqSum, .LmNorm, .LmNorm1f, LmOutFloor)
+                plotFuncs.genNoiseCloopPoints(plotData, complexA, filtFunc, complexB, .RAO, Mvals, .R, FpfdHz, VnsqSum, .LmNorm, .LmNorm1f, LmOutFloor)
             Else
                 plotFuncs.genNoiseOloopPoints(plotData, Mvals, VnsqSum, LmOutFloor)
             End If
@@ -270,7 +266,7 @@ Public Module plotting
                     VnsqSum(OutSeries) = Sqrt(2 * VnsqSum(OutSeries))
                     ' Radians divided by 2π·f give seconds; with f in MHz the 1e-6 makes the
                     ' result ps. Example: 1e-3 rad at 100 MHz is 1.59 ps.
-                    rmsJitter_ps = VnsqSum(OutSeries) / (6.28318530717959D * .CalcFoutMHz(OutSeries) * 0.000001D)
+                    rmsJitter_ps = VnsqSum(OutSeries) / (TWOPI * .CalcFoutMHz(OutSeries) * 0.000001D)
                     jitterText &= "OUT" & Format(OutSeries, "") & ": "
                     jitterText &= Format(rmsJitter_ps, "###0.000") & " ps" & vbCrLf
                 End If
@@ -310,10 +306,10 @@ Public Module plotting
         Dim row1Max As Integer
         Dim seriesColor As System.Drawing.Color
         Dim seriesDash As DataVisualization.Charting.ChartDashStyle
-        Dim d0 As Boolean
+        Dim showRef As Boolean
         Dim d1 As Boolean = True
-        Dim cD As Boolean
-        Dim SYNColts As Boolean
+        Dim showIn As Boolean
+        Dim showSync As Boolean
         Dim SYSCTpulses As Short
         Dim thighEdges As Integer
         Dim text As String
@@ -358,7 +354,7 @@ Public Module plotting
             numEdges = 0
 
             SYSCTpulses = .SYSCTpulses(.SYSCT)
-            For i = 0 To 10
+            For i = 0 To devConst.MAXOUTPUT
                 If .PD(i) <= 1 Then
                     numEdges += 1
                     'use width of pulse because max IDX0 could be large and even
@@ -392,12 +388,12 @@ next1:
             ITx = 0
             IDYs = 0
             If .is52 Then
-                d0 = True
-                cD = False
+                showRef = True
+                showIn = False
                 numEdges += 1
 
                 If .PARSYNC = 1 Then
-                    SYNColts = True
+                    showSync = True
                     numEdges += 1
                     ITx += 1 + .N
                     ' REF rising edges in 1 ms, rounded up to a multiple of R, plus one. Example:
@@ -415,9 +411,9 @@ next1:
                 IDYmax += ITx
                 IDYmax = Math.Max(CInt(1.25 * IDYs), IDYmax)
             Else
-                d0 = False
-                cD = True
-                SYNColts = False
+                showRef = False
+                showIn = True
+                showSync = False
                 numEdges += 1
                 ' IN toggles every tick, so it runs at the VCO rate.
                 IDYs = 1
@@ -425,7 +421,7 @@ next1:
                 divide1 = Ceiling(IDYs)
                 If .PARSYNC = 1 Then
                     IDYs = 2
-                    SYNColts = True
+                    showSync = True
                     numEdges += 1
                     ITx += IDYs
                 End If
@@ -441,7 +437,7 @@ next1:
             ' Walks outputs 10 down to 0 with the same PD filter as the Y loop below, so
             ' plotIT0(j) is the start time of series j. Changing the order or the filter in only
             ' one of the two loops breaks that pairing.
-            For i = 10 To 0 Step -1
+            For i = devConst.MAXOUTPUT To 0 Step -1
                 If settings.PD(i) <= 1 Then
                     plotIT0(j) = .ADELns(i, True)
                     j += 1
@@ -459,7 +455,7 @@ next1:
         j = 0
         deltaIDYmax = 0
         ' for each series
-        For i = 10 To 0 Step -1
+        For i = devConst.MAXOUTPUT To 0 Step -1
             If settings.PD(i) <= 1 Then
                 ' get divide values for current output
                 If settings.PD(i) = 1 Then
@@ -519,23 +515,23 @@ next1:
 
         ' add standalone squiggle for reference or input signal
         With plotData
-            If d0 Or cD Then
+            If showRef Or showIn Then
                 plotFuncs.genYsquiggle(plotData, False, divide0, divide1, 0, j)
                 plotData.seriesOutput(j) = -1
                 .seriesFonts(j) = textFont
                 .seriesColors(j) = textColor
                 .seriesDashStyle(j) = textDash
 
-                If d0 Then
+                If showRef Then
                     .seriesNames(j) = "REF"
                     j += 1
-                ElseIf cD Then
+                ElseIf showIn Then
                     .seriesNames(j) = "IN"
                     j += 1
                 End If
             End If
 
-            If SYNColts Then
+            If showSync Then
                 ' With both divides at Int16.MaxValue the counter wraps only once in range. The
                 ' inverted SYNC row starts high, drops low at point divide1 + d0Tick, then stays
                 ' low.
@@ -553,9 +549,9 @@ next1:
 
         With plotData
             .titles(0) = "SYNC Pin"
-            If SYNColts = False Then
+            If showSync = False Then
                 .titles(1) = "Timing not critical." & vbCrLf & "Thigh >= 1ms."
-            ElseIf SYNColts = d1 Then
+            ElseIf showSync = d1 Then
                 If settings.is52 Then
                     .titles(1) = "Aligned to REF." & vbCrLf
                     If settings.R = 1 Then
@@ -641,10 +637,10 @@ next1:
         Dim plotData As New plotData
         Dim xFunc As New xFunc
         Dim filtFunc As New filtFunc
-        Dim CalcVCOLm, FrefHz As Double
+        Dim CalcVCOLm, LmNormFull As Double
         Dim ii As Integer
-        Dim MvalDBsum As Double
-        Dim VnSqTarget As Double
+        Dim refRiseDB As Double
+        Dim refFloorDBc As Double
         Dim RdB20 As Double
         Dim maxNoiseBWkHz As Double
         Dim complexA As New complex
@@ -656,22 +652,22 @@ next1:
         With settings
             CalcVCOLm = .CalcVCOLm
 
-            ' FrefHz holds a dB level: the normalised floor plus 10·log10(Fpfd).
-            FrefHz = .LmNorm + dB10(CDbl(.CalcFpfdMHz * 1000000))
+            ' LmNormFull holds a dB level: the normalised floor plus 10·log10(Fpfd).
+            LmNormFull = .LmNorm + dB10(CDbl(.CalcFpfdMHz * 1000000))
             ' The reference is lowered by 20·log10(R). Example: R = 4 gives 12.04 dB.
             RdB20 = dB20(.R)
 
-            MvalDBsum = dB20(.N) - 2.2
+            refRiseDB = dB20(.N) - 2.2
             ' The model's floor becomes the power sum of the lowered reference floor and that PFD
             ' level.
-            VnSqTarget = sumPowDB(.REFparams.LmFloorDBc - RdB20, FrefHz)
+            refFloorDBc = sumPowDB(.REFparams.LmFloorDBc - RdB20, LmNormFull)
             ' 561 points over 7 decades gives 80 points per decade.
             plotFuncs.genXVals(plotData, New Double() {10}, 100000000.0#, 561, True, 3)
             If settings.UseRefNoise Then
-                plotFuncs.interpYNoise(plotData, settings.RefNoise, 0, -RdB20, FrefHz)
+                plotFuncs.interpYNoise(plotData, settings.RefNoise, 0, -RdB20, LmNormFull)
             Else
                 With .REFparams
-                    plotFuncs.genYNoise(plotData, .LmDBc - RdB20, .LmOffsetKHz * 1000, .Freq1fKHz * 1000, VnSqTarget)
+                    plotFuncs.genYNoise(plotData, .LmDBc - RdB20, .LmOffsetKHz * 1000, .Freq1fKHz * 1000, refFloorDBc)
                 End With
             End If
 
@@ -688,7 +684,7 @@ next1:
             For ii = 0 To .numPoints - 1
                 ' Only the first crossing is kept; later points leave the result alone.
                 If maxNoiseBWkHz = 0 Then
-                    If .yVals(0)(ii) + MvalDBsum > .yVals(1)(ii) Then
+                    If .yVals(0)(ii) + refRiseDB > .yVals(1)(ii) Then
                         maxNoiseBWkHz = .xVals(0)(ii) / 1000
                     End If
                 End If
@@ -711,7 +707,6 @@ next1:
                               Optional ByVal marginDB As Double = 5) As Double
 
         Dim frequencyIsNewLow As Boolean
-        Dim maxNoiseBWkHz As Double
         Dim ii, jj, shiftPts As Integer
         Dim yCL, yRefResponse As Double
 
@@ -743,9 +738,7 @@ next1:
             End With
         Loop While frequencyIsNewLow And shiftPts < 0
         ' reset shift
-        maxNoiseBWkHz = (10 ^ (-shiftPts / ptsDec)) * fo
-
-        Return maxNoiseBWkHz
+        Return (10 ^ (-shiftPts / ptsDec)) * fo
 
     End Function
 
@@ -963,7 +956,7 @@ next1:
                         ElseIf (plotType = 2) Then
                             If Not settings.OutputPlotEn(series) Then
                                 disabled = True
-                            ElseIf (series <= 10) Then
+                            ElseIf (series <= devConst.MAXOUTPUT) Then
                                 If (settings.PD(series) > 0) Then
                                     disabled = True
                                 End If
@@ -1105,7 +1098,6 @@ next1:
         Dim NumTicks As Integer
         Dim tickFreq As Double
         Dim tickString As String
-        Dim powOf10 As Double
         Dim i As Integer
 
         ' One label point per decade. Example: 10 Hz to 100 MHz gives 8 labels, from 10 to 100M.
@@ -1115,8 +1107,7 @@ next1:
         With series
             .Points.Clear()
             For i = 0 To NumTicks - 1
-                powOf10 = 10 ^ (i)
-                tickFreq = powOf10 * minX
+                tickFreq = 10 ^ (i) * minX
                 .Points.AddXY(tickFreq, -300)
                 If tickFreq >= 1000000000 Then
                     ' The backslash makes the suffix literal: 2e9 prints as 2G.
@@ -1437,7 +1428,7 @@ next1:
             Optional ByVal numSeries As Short = 1, Optional ByVal freqPoints As Boolean = True)
 
             ' for time points, x values = n*dTick
-            Dim t, t10 As Double
+            Dim t10 As Double
             Dim xstart As Double
             Dim x, i, j As Integer, incr As Double
 
@@ -1463,11 +1454,9 @@ next1:
                     End If
                     For i = 0 To (points - 1)
                         If logX Then
-                            t = xstart * (10 ^ (i / incr))
-                            .xVals(0)(i) = t
+                            .xVals(0)(i) = xstart * (10 ^ (i / incr))
                         Else
-                            t = xstart + (incr * i)
-                            .xVals(0)(i) = t
+                            .xVals(0)(i) = xstart + (incr * i)
                         End If
                     Next
 
@@ -1509,7 +1498,7 @@ next1:
             Dim i As Integer
             Dim counter As Short
             Dim bottomY, topY As Double
-            Dim PD As Boolean
+            Dim isHigh As Boolean
             Dim startSense As Boolean
             Dim divide As Short
             Dim pulseCount As Short
@@ -1525,10 +1514,10 @@ next1:
                 ' delay 1.5, d0Tick 2 and divide 4 start the counter at -2, and it toggles at
                 ' point 5.
                 If invert Then
-                    PD = True
+                    isHigh = True
                     divide = state1Divide
                 Else
-                    PD = False
+                    isHigh = False
                     divide = state0Divide
                 End If
                 ' delayClocks are float or double for SYNCT edge fractional times
@@ -1547,10 +1536,10 @@ next1:
                         ' output divide M gives M + M ticks, which is M VCO periods.
                         If (counter >= divide) Then
 
-                            PD = Not PD
+                            isHigh = Not isHigh
                             counter = 0
                             pulseCount += 1
-                            Select Case PD
+                            Select Case isHigh
                                 Case True
                                     divide = state1Divide
                                 Case False
@@ -1559,9 +1548,9 @@ next1:
                         End If
                     End If
 
-                    If PD = False Then
+                    If isHigh = False Then
                         .yVals(series)(i) = bottomY
-                    ElseIf PD = startSense Then
+                    ElseIf isHigh = startSense Then
                         .yVals(series)(i) = topY
                     End If
                 Next
@@ -2028,12 +2017,12 @@ next1:
             Dim Divisor2 As New complex
             Dim D1Sq, D2Sq, Offset, Ffull, FfullPrev As Double
             Dim LmNormFull, RdivDB, FvcoHz As Double
-            Dim KvcoSq(10) As Double
-            Dim LmOut(10) As Object
-            Dim VnsqNum(10) As Double
-            Dim VnsqDenom(10) As Double
-            Dim VnsqPrev(10) As Double
-            Dim PreviousVnSum(10) As Double
+            Dim MvalSq(devConst.MAXOUTPUT) As Double
+            Dim MvalDB(devConst.MAXOUTPUT) As Object
+            Dim VnsqNum(devConst.MAXOUTPUT) As Double
+            Dim VnsqFloor(devConst.MAXOUTPUT) As Double
+            Dim VnsqPrev(devConst.MAXOUTPUT) As Double
+            Dim PreviousVnSum(devConst.MAXOUTPUT) As Double
             Dim VnsqRef, VnsqRdiv, VnsqVCO, VnsqLoopFilter, VnsqNorm As Double
             Dim LmNorm1fSlope, VnsqN1fSlope, VnsqN1f, VnTotal As Double
             Dim MvalIndex, PointNum As Integer
@@ -2044,15 +2033,15 @@ next1:
             RdivDB = dB20(Rval)
             FvcoHz = Fpfd / Nx.Re
 
-            For MvalIndex = 0 To 10
+            For MvalIndex = 0 To devConst.MAXOUTPUT
                 PreviousVnSum(MvalIndex) = 0
                 ' An M of 0 makes this zero, and that output's levels then come out infinite.
-                KvcoSq(MvalIndex) = Mvals(MvalIndex) * Mvals(MvalIndex)
-                LmOut(MvalIndex) = dB20(Mvals(MvalIndex))
+                MvalSq(MvalIndex) = Mvals(MvalIndex) * Mvals(MvalIndex)
+                MvalDB(MvalIndex) = dB20(Mvals(MvalIndex))
                 ' The output floor is raised by M² here so that the later division by M² leaves it
                 ' unchanged, while the shared noise drops by 20·log10(M). Example: M = 4 lowers
                 ' the shared noise by 12.04 dB.
-                VnsqDenom(MvalIndex) = aLog10(LmOutFloor(MvalIndex) + LmOut(MvalIndex))
+                VnsqFloor(MvalIndex) = aLog10(LmOutFloor(MvalIndex) + MvalDB(MvalIndex))
             Next
 
             ' Scales the normalised PFD floor to the actual comparison rate. Example: LmNorm -220
@@ -2098,10 +2087,10 @@ next1:
 
                     VnTotal = VnsqRdiv + VnsqVCO + VnsqN1f
 
-                    For MvalIndex = 0 To 10
+                    For MvalIndex = 0 To devConst.MAXOUTPUT
                         ' Dividing by M² gives VnTotal/M² + floor, in linear power per Hz, so the
                         ' output floor is not reduced by the divider.
-                        VnsqNum(MvalIndex) = (VnTotal + Offset + VnsqDenom(MvalIndex)) / KvcoSq(MvalIndex)
+                        VnsqNum(MvalIndex) = (VnTotal + Offset + VnsqFloor(MvalIndex)) / MvalSq(MvalIndex)
                         .yVals(MvalIndex)(PointNum) = dB10(VnsqNum(MvalIndex))
 
                         ' update rms integrated noise values
@@ -2119,7 +2108,7 @@ next1:
             End With
 
             ' now determine rms jitter per series
-            For MvalIndex = 0 To 10
+            For MvalIndex = 0 To devConst.MAXOUTPUT
                 Vn2sum(MvalIndex) = PreviousVnSum(MvalIndex)
             Next
 
@@ -2132,12 +2121,12 @@ next1:
         ''' </summary>
         Public Sub genNoiseOloopPoints(ByRef plotData As plotData, ByVal Mvals() As Integer, ByRef Vn2sum() As Double, ByRef LmOutFloor() As Double)
 
-            Dim KvcoSq(10) As Double
-            Dim LmOut(10) As Object
-            Dim VnsqNum(10) As Double
-            Dim VnsqDenom(10) As Double
-            Dim VnsqPrev(10) As Double
-            Dim PreviousVnSum(10) As Double
+            Dim MvalSq(devConst.MAXOUTPUT) As Double
+            Dim MvalDB(devConst.MAXOUTPUT) As Object
+            Dim VnsqNum(devConst.MAXOUTPUT) As Double
+            Dim VnsqFloor(devConst.MAXOUTPUT) As Double
+            Dim VnsqPrev(devConst.MAXOUTPUT) As Double
+            Dim PreviousVnSum(devConst.MAXOUTPUT) As Double
             Dim Offset, VnsqVCO, Ffull, FfullPrev As Double
             Dim MvalIndex As Integer
             Dim PointNum As Integer
@@ -2145,20 +2134,20 @@ next1:
             ' The same 1e-21 keeps dB10 finite when a level is zero.
             Offset = 10 ^ -21
 
-            For MvalIndex = 0 To 10
+            For MvalIndex = 0 To devConst.MAXOUTPUT
                 PreviousVnSum(MvalIndex) = 0
-                KvcoSq(MvalIndex) = Mvals(MvalIndex) * Mvals(MvalIndex)
-                LmOut(MvalIndex) = dB20(Mvals(MvalIndex))
-                VnsqDenom(MvalIndex) = aLog10(LmOutFloor(MvalIndex) + LmOut(MvalIndex))
+                MvalSq(MvalIndex) = Mvals(MvalIndex) * Mvals(MvalIndex)
+                MvalDB(MvalIndex) = dB20(Mvals(MvalIndex))
+                VnsqFloor(MvalIndex) = aLog10(LmOutFloor(MvalIndex) + MvalDB(MvalIndex))
             Next
 
             With plotData
                 For PointNum = 0 To (.numPoints - 1)
                     Ffull = .xVals(0)(PointNum)
                     VnsqVCO = aLog10(.yVals(11)(PointNum))  'convert dB to V^2/Hz
-                    For MvalIndex = 0 To 10
+                    For MvalIndex = 0 To devConst.MAXOUTPUT
 
-                        VnsqNum(MvalIndex) = (VnsqVCO + Offset + VnsqDenom(MvalIndex)) / KvcoSq(MvalIndex)
+                        VnsqNum(MvalIndex) = (VnsqVCO + Offset + VnsqFloor(MvalIndex)) / MvalSq(MvalIndex)
                         .yVals(MvalIndex)(PointNum) = dB10(VnsqNum(MvalIndex))
 
                         ' update rms integrated noise values
@@ -2172,7 +2161,7 @@ next1:
             End With
 
             ' now determine rms jitter per series
-            For MvalIndex = 0 To 10
+            For MvalIndex = 0 To devConst.MAXOUTPUT
                 Vn2sum(MvalIndex) = PreviousVnSum(MvalIndex)
             Next
 
