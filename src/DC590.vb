@@ -286,12 +286,12 @@ Public Class DC590
     Private Function openSN(ByRef SN As String, ByRef ftHandle As Integer, Optional ByVal timeout As Integer = 50) As Integer
         openSN = FT_OpenEx(SN, FT_OPEN_BY_SERIAL_NUMBER, ftHandle)
         If openSN = FT_OK Then
-            ' 3 is FT_PURGE_RX Or FT_PURGE_TX, which drops stale bytes in both directions.
-            FT_Purge(ftHandle, 3)
+            ' FT_PURGE_RX Or FT_PURGE_TX drops stale bytes in both directions.
+            FT_Purge(ftHandle, FT_PURGE_RX Or FT_PURGE_TX)
             FT_SetTimeouts(ftHandle, timeout, timeout)
             FT_SetBaudRate(ftHandle, FT_BAUD_115200)
-            FT_SetDataCharacteristics(ftHandle, 8, 0, 0)
-            openSN = FT_SetFlowControl(ftHandle, 0, 0, 0)
+            FT_SetDataCharacteristics(ftHandle, FT_DATA_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE)
+            openSN = FT_SetFlowControl(ftHandle, FT_FLOW_NONE, 0, 0)
         End If
     End Function
     ''' <summary>
@@ -302,7 +302,7 @@ Public Class DC590
         Dim intRC, lngTotal, lngBytes As Integer
         lngTotal = sendString.Length
         intRC = FT_Write(ftHandlei, sendString, lngTotal, lngBytes)
-        If (lngTotal <> lngBytes Or intRC <> 0) Then
+        If (lngTotal <> lngBytes Or intRC <> FT_OK) Then
             Return -1
         End If
     End Function
@@ -369,11 +369,11 @@ Public Class DC590
         deviceInfo.found590 = False
         deviceInfo.ftHandle = 0
         ' Preallocated 32-character buffer for the driver to write the description into.
-        resString = StrDup(32, vbNullChar)
+        resString = StrDup(FTSTRLEN, vbNullChar)
         errorCode = FT_ListDevicesDescription(deviceInfo.deviceNum, resString, FT_LIST_BY_INDEX Or FT_OPEN_BY_DESCRIPTION)
         If (StrComp(resString, "USB <-> Serial", CompareMethod.Text) = 0 Or StrComp(resString, "USB SERIAL CONTROLLER", CompareMethod.Text) = 0) Then
 
-            deviceInfo.SN = StrDup(32, vbNullChar)
+            deviceInfo.SN = StrDup(FTSTRLEN, vbNullChar)
             errorCode = FT_ListDevicesDescription(deviceInfo.deviceNum, deviceInfo.SN, FT_LIST_BY_INDEX Or FT_OPEN_BY_SERIAL_NUMBER)
 
             If errorCode = FT_OK Then
@@ -430,7 +430,7 @@ Public Class DC590
             End If
             ' Purging drops any leftover reply bytes so they cannot prefix the next response. The
             ' function result becomes the purge result.
-            readPostageEE = FT_Purge(ftHandlei, 3)
+            readPostageEE = FT_Purge(ftHandlei, FT_PURGE_RX Or FT_PURGE_TX)
             Thread.Sleep(1)
         ElseIf readPostageEE = FT_OK And resString = "" Then
             EEString = "(unknown)"
@@ -457,7 +457,7 @@ Public Class DC590
             Exit Function
         End If
         ' Caps the scan at the size of p590Info.
-        If numberOfDevices > 8 Then numberOfDevices = 8
+        If numberOfDevices > MAXFTDIDEVICES Then numberOfDevices = MAXFTDIDEVICES
         For count = 0 To numberOfDevices - 1
             foundEmUp.deviceNum = count
             Call get590info(foundEmUp)
@@ -542,7 +542,7 @@ Public Class DC590
 
     End Function
     Public Function close590(ByVal ftHandle As Integer) As Integer
-        If FT_Close(ftHandle) <> 0 Then Return 1
+        If FT_Close(ftHandle) <> FT_OK Then Return 1
         Return 0
     End Function
     ''' <summary>
@@ -579,7 +579,7 @@ Public Class DC590
         Set(ByVal value As String)
             If p590Devices <= 0 Then find590()
             If p590Devices > 0 Then
-                p590SN = value.PadRight(32, vbNullChar)
+                p590SN = value.PadRight(FTSTRLEN, vbNullChar)
                 set590pointer()
             End If
         End Set

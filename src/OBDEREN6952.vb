@@ -16,7 +16,7 @@ Public Class OBDEREN6952
     ''' upper block. Entries 57..111 are never read or written by readRegs or writeRegs. All values
     ''' are zero until a read or a setter fills them.
     ''' </summary>
-    Private pRegs(119) As Byte
+    Private pRegs(devConst.LASTREG) As Byte
     Private pAutoWrite As Boolean = False
     Private pAutoRead As Boolean = False
     ''' <summary>
@@ -238,24 +238,24 @@ Public Class OBDEREN6952
         wrappedOver = False
 
         ' Start addresses 57..111 are rejected, and the method returns 0 without opening the port.
-        If startReg < 0 Or startReg > 119 Or (startReg > 56 And startReg < 112) Then
+        If startReg < 0 Or startReg > devConst.LASTREG Or (startReg > devConst.ROLLREG And startReg < devConst.HIDDENREG) Then
             Exit Function
         End If
 
         ' An end above 119 is outside pRegs. An upper-block start with an end below 112 would
         ' cross into the gap, so both are rejected.
-        If (startReg <= 119 And endReg > 119) Or (startReg >= 112 And endReg < 112) Then
+        If (startReg <= devConst.LASTREG And endReg > devConst.LASTREG) Or (startReg >= devConst.HIDDENREG And endReg < devConst.HIDDENREG) Then
             Exit Function
         End If
 
         ' The upper block never wraps, so there a reversed range is rejected instead of wrapped.
-        If startReg >= 112 And endReg < startReg Then
+        If startReg >= devConst.HIDDENREG And endReg < startReg Then
             Exit Function
         End If
 
         ' Upper-block registers are always sent one transaction per register, whatever the caller
         ' passed for singleShot.
-        If startReg >= 112 Then
+        If startReg >= devConst.HIDDENREG Then
             singleShot = True
             numBytes = CByte(CInt(endReg - startReg) + 1)
         Else
@@ -274,15 +274,15 @@ Public Class OBDEREN6952
         If Not singleShot Then
             ' In burst mode the write address is register*2 and is sent once. Reg 8 gives "xS10",
             ' and the data bytes that follow go to 8, 9 and so on.
-            strZ = "xS" & formatHex(CInt(startReg * 2))
+            strZ = "xS" & formatHex(startReg * 2)
         Else
             strZ = ""
         End If
 
-        ' On wrap the first pass stops at 56 and the second pass at 250 continues from 0. The
+        ' On wrap the first pass stops at 56 and the second pass continues from 0. The
         ' string order must match this so bytes land on the intended registers.
         If wrappedOver Then
-            endMidAddr = 56
+            endMidAddr = devConst.ROLLREG
         Else
             endMidAddr = endReg
         End If
@@ -394,20 +394,20 @@ Public Class OBDEREN6952
         Dim strZ As String = ""
         Dim wrappedOver As Boolean = False
 
-        If startReg < 0 Or startReg > 119 Or (startReg > 56 And startReg < 112) Then
+        If startReg < 0 Or startReg > devConst.LASTREG Or (startReg > devConst.ROLLREG And startReg < devConst.HIDDENREG) Then
             Exit Function
         End If
 
-        If (startReg <= 119 And endReg > 119) Or (startReg >= 112 And endReg < 112) Then
+        If (startReg <= devConst.LASTREG And endReg > devConst.LASTREG) Or (startReg >= devConst.HIDDENREG And endReg < devConst.HIDDENREG) Then
             Exit Function
         End If
 
-        If startReg >= 112 And endReg < startReg Then
+        If startReg >= devConst.HIDDENREG And endReg < startReg Then
             Exit Function
         End If
 
         ' As in writeRegs, the upper block is always read one register per transaction.
-        If startReg >= 112 Then
+        If startReg >= devConst.HIDDENREG Then
             singleShot = True
             numBytes = CInt(endReg - startReg) + 1
         Else
@@ -424,7 +424,7 @@ Public Class OBDEREN6952
 
         If wrappedOver Then
 
-            endMidAddr = CInt(56)
+            endMidAddr = devConst.ROLLREG
 
         Else
 
@@ -433,7 +433,7 @@ Public Class OBDEREN6952
         End If
 
         ' Burst mode sends one read address and asks for all numBytes at once. After 56 the parse
-        ' loop at 421 assigns the bytes to regs 0 upward, so a wrapped burst expects the part's
+        ' loop below assigns the bytes to regs 0 upward, so a wrapped burst expects the part's
         ' reply to continue from 56 to 0.
         If singleShot = False Then
             buildRdString(strZ, startReg, numBytes)
@@ -460,7 +460,7 @@ Public Class OBDEREN6952
             Return -1
         End If
 
-        ' read590 is given returnBytes and its value is compared with numBytes at 406, so a reply
+        ' read590 is given returnBytes and its value is compared with numBytes below, so a reply
         ' of the wrong length is reported as -3.
         dStatus = DC590.read590(handle, strZ, recString, returnBytes, 1) 'read back string
 
@@ -672,7 +672,7 @@ Public Class OBDEREN6952
     Public ReadOnly Property HIDDENREG() As Byte
         'base address of the upper register block (112)
         Get
-            Return CByte(&H70)
+            Return devConst.HIDDENREG
         End Get
     End Property
 
@@ -949,7 +949,7 @@ Public Class OBDEREN6952
         'write to reg 15 + 4n
 
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 'open/close communications in readRegisters
                 pAddr = CByte(15 + 4 * output)
 
@@ -963,7 +963,7 @@ Public Class OBDEREN6952
             End If
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 'open/close communications in writeRegisters
                 pAddr = CByte(15 + 4 * output)
                 ' The whole register is replaced, so bits 7..6 of reg 15+4n become 0 on every
@@ -1184,21 +1184,21 @@ Public Class OBDEREN6952
         'write to reg 13 + 4n
 
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 'open/close communications in readRegisters
                 pAddr = CByte(13 + 4 * output)
                 If pAutoRead Then
                     pStat = readRegs(pAddr, CByte(pAddr + 1))
                 End If
-                Return CInt((pRegs(pAddr) And &HF) << 8 Or pRegs(pAddr + 1))
+                Return (pRegs(pAddr) And &HF) << 8 Or pRegs(pAddr + 1)
             Else
                 Return 0
             End If
         End Get
         Set(value As Int32)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
-                If value >= 0 And value <= 4095 Then
+                If value >= devConst.DDELMIN And value <= devConst.DDELMAX Then
                     pOldVal = CUInt(((pRegs(pAddr) And &HF) << 8) Or pRegs(pAddr + 1))
                     ' putBits keeps SRQEN, MODE and OINV, which share the upper nibble of this
                     ' register. Both registers are then written in one call.
@@ -1406,7 +1406,7 @@ Public Class OBDEREN6952
     Public ReadOnly Property MADDR(ByVal output As Byte) As Byte
         'returns address of reg 12 + 4n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 Return pAddr
             Else
@@ -1422,7 +1422,7 @@ Public Class OBDEREN6952
         'read from reg 12 + 4n
         'write to reg 12 + 4n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 If pAutoRead Then
                     pStat = readRegs(pAddr, pAddr)
@@ -1433,7 +1433,7 @@ Public Class OBDEREN6952
             End If
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 If value >= 0 And value <= 7 Then
                     pRegs(pAddr) = putBits(pRegs(pAddr), value, 2, 0)
@@ -1452,7 +1452,7 @@ Public Class OBDEREN6952
         'read from reg 13 + 4n
         'write to reg 13 + 4n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
                 If pAutoRead Then
                     pStat = readRegs(pAddr, pAddr)
@@ -1464,7 +1464,7 @@ Public Class OBDEREN6952
             End If
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
                 If value >= 0 And value <= 31 Then
                     pRegs(pAddr) = putBits(pRegs(pAddr), value, 6, 5)
@@ -1483,7 +1483,7 @@ Public Class OBDEREN6952
         'read from reg 12 + 4n
         'write to reg 12 + 4n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 If pAutoRead Then
                     pStat = readRegs(pAddr, pAddr)
@@ -1495,7 +1495,7 @@ Public Class OBDEREN6952
             End If
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 If value >= 0 And value <= 31 Then
                     pRegs(pAddr) = putBits(pRegs(pAddr), value, 7, 3)
@@ -1514,7 +1514,7 @@ Public Class OBDEREN6952
         'read from reg 12 + 4n
         'write to reg 12 + 4n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 If pAutoRead Then
                     pStat = readRegs(pAddr, pAddr)
@@ -1525,7 +1525,7 @@ Public Class OBDEREN6952
             End If
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(12 + 4 * output)
                 pRegs(pAddr) = value
                 If pAutoWrite Then
@@ -1552,7 +1552,7 @@ Public Class OBDEREN6952
 
         End Get
         Set(value As Int32)
-            If value >= 0 And value <= 65535 Then
+            If value >= 0 And value <= devConst.NDMAX Then
                 'open/close communications in writeRegisters
                 pAddr = 8
                 pOldVal = CUShort(pRegs(pAddr)) << 8 Or pRegs(pAddr + 1)
@@ -1569,7 +1569,7 @@ Public Class OBDEREN6952
         'read from reg 13 + 4 * n
         'write to reg 13 + 4 * n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
                 pBit = 4
                 If pAutoRead Then
@@ -1581,7 +1581,7 @@ Public Class OBDEREN6952
             End If
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
                 pBit = 4
                 pRegs(pAddr) = putBits(pRegs(pAddr), value, pBit, pBit)
@@ -1655,10 +1655,9 @@ Public Class OBDEREN6952
         'loop through code settings to find index
         Dim i As Byte
         Dim match As Boolean = False
-        Dim start As Int32 = 0
         ' The last entry of PARTNUMS is never compared. PartMatchesEE applies the same bound with
         ' Length - 1.
-        For i = CByte(start) To CByte(dC.PARTNUMS.Length - 2) 'last checked value should be -2, not -1
+        For i = 0 To CByte(dC.PARTNUMS.Length - 2) 'last checked value should be -2, not -1
             If partCode = dC.PARTNUMS(i) Then
                 match = True
                 pPartIndex = i
@@ -1689,7 +1688,7 @@ Public Class OBDEREN6952
         'read from reg 3 + n / 4
         'write to reg 3 + n / 4
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 ' Example: output 6 gives pBit (6 And 3) << 1 = 4 and reg 3 + (6 >> 2) = 4, so
                 ' bits 5..4 of reg 4. The limit of 10 matters because output 11 would land on reg
                 ' 5 bits 7..6, which hold TEMPO and PDSRQ.
@@ -1707,7 +1706,7 @@ Public Class OBDEREN6952
         End Get
 
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pBit = CByte((output And 3) << 1)
                 pAddr = CByte(3 + (output >> 2))
 
@@ -1906,11 +1905,11 @@ Public Class OBDEREN6952
                 pStat = readRegs(pAddr, CByte(pAddr + 1))
             End If
 
-            Return CInt((pRegs(pAddr) And 3) << 8 Or pRegs(pAddr + 1))
+            Return (pRegs(pAddr) And 3) << 8 Or pRegs(pAddr + 1)
 
         End Get
         Set(value As Int32)
-            If value >= 0 And value <= 1023 Then
+            If value >= 0 And value <= devConst.RMAX Then
                 'open/close communications in writeRegisters
                 pAddr = 6
                 pOldVal = CUInt(((pRegs(pAddr) And 3) << 8) Or pRegs(pAddr + 1))
@@ -1977,7 +1976,7 @@ Public Class OBDEREN6952
         'read from reg 13 + 4n
         'write to reg 13 + 4n
         Get
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
                 pBit = 7
                 If pAutoRead Then
@@ -1990,7 +1989,7 @@ Public Class OBDEREN6952
 
         End Get
         Set(value As Byte)
-            If output >= 0 And output <= 10 Then
+            If output >= 0 And output <= devConst.MAXOUTPUT Then
                 pAddr = CByte(13 + 4 * output)
                 pBit = 7
                 pRegs(pAddr) = putBits(pRegs(pAddr), value, pBit, pBit)
@@ -2256,11 +2255,8 @@ Public Class OBDEREN6952
         Dim b7 As Boolean
         b7 = getBits(pRegs(1), 7, 7) > 0
 
-        Dim bb As Boolean
         ' Example: b0 true with reg 1 = 0x90 gives True Xor True, so STAT returns 0.
-        bb = b0 Xor b7
-
-        If bb Then
+        If b0 Xor b7 Then
             Return 1
         Else
             Return 0
@@ -2296,8 +2292,7 @@ Public Class OBDEREN6952
             ' readEE set.
             Dim partID As String = EE590(address)
             Dim i As Byte
-            Dim start As Int32 = 0
-            For i = CByte(start) To CByte(dC.PARTIDS.Length - 1)
+            For i = 0 To CByte(dC.PARTIDS.Length - 1)
                 If partID = dC.PARTIDS(i) Then
                     partIndex = i
                     pEEpartID = partID
@@ -2332,8 +2327,7 @@ Public Class OBDEREN6952
     ''' </summary>
     Private Function getBits(srcByte As Byte, msb As Object, lsb As Object) As Byte
         srcByte = CByte(srcByte << (7 - msb))
-        Dim destByte As Byte = CByte(srcByte >> (7 - msb + lsb))
-        Return destByte
+        Return CByte(srcByte >> (7 - msb + lsb))
     End Function
 
     ''' <summary>
@@ -2348,15 +2342,14 @@ Public Class OBDEREN6952
         ' 2) is 0x03, and Not(0x03 << 5) is 0x9F.
         mask = CByte(Not (mask << (msb - lsb + 1)))
         mask = CByte(Not (mask << lsb))
-        destByte = CByte(destByte And mask)
+        destByte = destByte And mask
         ' The two shifts clear srcBits above the field's width, and the third moves it into place.
         ' With dest 0xFF, src 2, msb 6, lsb 5: 0xFF And 0x9F is 0x9F, src becomes 0x40, and the
         ' result is 0xDF.
         srcBits = CByte(srcBits << (7 - msb + lsb))
         srcBits = CByte(srcBits >> (7 - msb + lsb))
         srcBits = CByte(srcBits << lsb)
-        Dim returnByte As Byte = CByte(srcBits Or destByte)
-        Return returnByte
+        Return srcBits Or destByte
     End Function
 
 

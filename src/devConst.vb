@@ -220,13 +220,11 @@ Public Class devConst
 
     'Calc output divisor value from MP and MD values
     Public Function calcMDivVal(ByVal MP As Byte, ByVal MD As Byte) As UShort
-        Dim t As UInt16
         ' Divider = 2^MD * (MP + 1): MP 31 and MD 2 give 4 * 32 = 128. The result must fit a
         ' UShort.
         Dim ma As UInt16 = CUShort(2 ^ MD)
         Dim mb As UInt16 = CUShort(MP + 1)
-        t = Convert.ToUInt16(CDec(ma * mb))
-        Return t
+        Return Convert.ToUInt16(CDec(ma * mb))
     End Function
 
     'gets near as possible Mdiv value from MP and MD values. on return, MP and MD values modified accordingly
@@ -295,14 +293,12 @@ Public Class devConst
     'returns Adel Tdps value from a given ADELStr text
     Public Function getTdpsFromStr(ByRef TdStr As String) As UInt16
         Dim ustr As String
-        Dim ui As UInt16
         '"NN ≈ NNNN ps", as createADELlist makes it
         'the segment after the approximation sign, without the last three characters (' ps')
         If TdStr.Length > 3 Then
             ustr = Left(TdStr, TdStr.Length - 3)
             ustr = ustr.Substring(ustr.IndexOf("≈") + 1)
-            ui = CUShort(CDbl(Format(ustr, "")))
-            Return ui
+            Return CUShort(CDbl(Format(ustr, "")))
         Else
             Return 0
         End If
@@ -322,7 +318,7 @@ Public Class devConst
             Select Case index
                 Case 1 To 31
                     K1 = 11.25 : K2 = 93.8 : K3 = 0.00285
-                Case 32 To 63
+                Case 32 To ADELMAX
                     K1 = 26.0 : K2 = -517.0 : K3 = 0.00125
 
                 Case Else
@@ -373,7 +369,7 @@ Public Class devConst
             ' (296 ps) over index 19 (308 ps).
             If delta < bestval Then
                 bestval = delta
-                bestidx = CByte(ALT)
+                bestidx = ALT
                 bestValDelta = CDbl(ADELUShortList(ALT))
             End If
         Next ALT
@@ -387,7 +383,7 @@ Public Class devConst
     Public Function getMaxADELIndex(ByVal foutMHz As Double) As Byte
         ' Upper bounds are inclusive; above 2250 MHz only index 0 is allowed.
         If foutMHz <= 750 Then
-            Return 63
+            Return ADELMAX
         ElseIf foutMHz <= 1000 Then
             Return 31
         ElseIf foutMHz <= 1500 Then
