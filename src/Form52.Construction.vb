@@ -60,7 +60,7 @@ Partial Class Form52
             status = -4
         Else
             ToolStripStatusText.Text = "Reading registers..."
-            status = Regs6952.readRegs(0, 56, False, False, True)
+            status = Regs6952.readRegs(0, devConst.ROLLREG, False, False, True)
         End If
         With Regs6952
             If status = 0 Then
@@ -105,8 +105,7 @@ Partial Class Form52
     End Sub
 
     Public Sub readLineArgs()
-        Dim argCount As Integer = My.Application.CommandLineArgs.Count
-        If argCount > 0 Then
+        If My.Application.CommandLineArgs.Count > 0 Then
             Dim fileName As String = My.Application.CommandLineArgs(0)
             OpenFileDialog1_FileOk(Nothing, Nothing, fileName)
         End If
@@ -114,7 +113,6 @@ Partial Class Form52
 
     Private Function createCheckBoxProps(ByVal srcB As CheckBox, ByVal name As String, ByVal text As String, ByVal parent As Object, ByVal location As Point) As CheckBox
         Dim newBox As New CheckBox
-        Dim tip As String
         With newBox
             .SuspendLayout()
             .Name = name
@@ -136,8 +134,7 @@ Partial Class Form52
             End If
             .Parent = CType(parent, Control)
             .Location = location
-            tip = ToolTip1.GetToolTip(srcB)
-            ToolTip1.SetToolTip(newBox, tip)
+            ToolTip1.SetToolTip(newBox, ToolTip1.GetToolTip(srcB))
             .ResumeLayout()
         End With
         Return newBox
@@ -145,7 +142,6 @@ Partial Class Form52
 
     Private Function createComboBoxProps(ByVal srcB As ComboBox, ByVal name As String, ByVal text As String, ByVal parent As Object, ByVal location As Point) As ComboBox
         Dim newBox As New ComboBox
-        Dim tip As String
         Dim item As Object
         With newBox
             .SuspendLayout()
@@ -175,8 +171,7 @@ Partial Class Form52
             .SelectedIndex = srcB.SelectedIndex
             .Parent = CType(parent, Control)
             .Location = location
-            tip = ToolTip1.GetToolTip(srcB)
-            ToolTip1.SetToolTip(newBox, tip)
+            ToolTip1.SetToolTip(newBox, ToolTip1.GetToolTip(srcB))
             .ResumeLayout()
         End With
         Return newBox
@@ -184,7 +179,6 @@ Partial Class Form52
 
     Private Function createLabelProps(ByVal srcB As Label, ByVal name As String, ByVal text As String, ByVal parent As Object, ByVal location As Point) As Label
         Dim newLabel As New Label
-        Dim tip As String
         With newLabel
             .SuspendLayout()
             .Name = name
@@ -206,8 +200,7 @@ Partial Class Form52
             End If
             .Parent = CType(parent, Control)
             .Location = location
-            tip = ToolTip1.GetToolTip(srcB)
-            ToolTip1.SetToolTip(newLabel, tip)
+            ToolTip1.SetToolTip(newLabel, ToolTip1.GetToolTip(srcB))
             .ResumeLayout()
         End With
         Return newLabel
@@ -215,7 +208,6 @@ Partial Class Form52
 
     Private Function createTextBoxProps(ByVal srcB As TextBox, ByVal name As String, ByVal text As String, ByVal parent As Object, ByVal location As Point) As TextBox
         Dim newBox As New TextBox
-        Dim tip As String
         With newBox
             .SuspendLayout()
             .Name = name
@@ -240,8 +232,7 @@ Partial Class Form52
             Else
                 .Text = srcB.Text
             End If
-            tip = ToolTip1.GetToolTip(srcB)
-            ToolTip1.SetToolTip(newBox, tip)
+            ToolTip1.SetToolTip(newBox, ToolTip1.GetToolTip(srcB))
             .ResumeLayout()
         End With
         Return newBox
@@ -249,7 +240,6 @@ Partial Class Form52
 
     Private Function createButtonProps(ByVal srcB As Button, ByVal name As String, ByVal text As String, ByVal parent As Object, ByVal location As Point) As Button
         Dim newButton As New Button
-        Dim tip As String
         With newButton
             .SuspendLayout()
             .Name = name
@@ -270,8 +260,7 @@ Partial Class Form52
             Else
                 .Text = srcB.Text
             End If
-            tip = ToolTip1.GetToolTip(srcB)
-            ToolTip1.SetToolTip(newButton, tip)
+            ToolTip1.SetToolTip(newButton, ToolTip1.GetToolTip(srcB))
             .ResumeLayout()
         End With
         Return newButton

@@ -28,10 +28,10 @@ Partial Public Class Form52
             namePrefix = Microsoft.VisualBasic.Left(.Name, .Name.Length - 2)
         End With
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             outNumStr = Format(i, "#")
             ' "0#" gives two digits (01 to 10) to match the 00 suffix of the template; the label
-            ' text at 71 uses "#" (1 to 10).
+            ' text uses "#" (1 to 10).
             digits = Format(i, "0#")
             ' Rows sit 24 px apart below the template, e.g. a template at Top 40 puts row 10 at 40
             ' + 240 = 280. The sum is Int16, so a template Top above 32527 overflows.
@@ -56,7 +56,7 @@ Partial Public Class Form52
         ' The template is added here, outside the loop, and gets no AddHandler in this method; the
         ' loop starts at 1.
         OutTypeDsgnBoxes.Add(OutTypeDsgnBox00)
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(OutTypeDsgnBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -71,7 +71,7 @@ Partial Public Class Form52
         ' Eleven choices "0" to "10", one per output number; an empty format string gives the
         ' plain number.
         loopCombo.Items.Clear()
-        For i = 0 To 10 + 0
+        For i = 0 To devConst.MAXOUTPUT
             loopCombo.Items.Add(Format(i, ""))
         Next i
 
@@ -84,7 +84,7 @@ Partial Public Class Form52
 
         PairDsgnBoxes.Add(PairDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(PairDsgnBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -106,7 +106,7 @@ Partial Public Class Form52
 
         FoutTargDsgnBoxes.Add(FoutTargDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(FoutTargDsgnBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -133,7 +133,7 @@ Partial Public Class Form52
 
         DDlyTargDsgnBoxes.Add(DDlyTargDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempText16 = createTextBoxProps(DDlyTargDsgnBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -164,7 +164,7 @@ Partial Public Class Form52
 
         ADlyTargDsgnBoxes.Add(ADlyTargDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempText16 = createTextBoxProps(ADlyTargDsgnBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -193,7 +193,7 @@ Partial Public Class Form52
 
         OInvDsgnTargBoxes.Add(OInvDsgnTargBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCheck = createCheckBoxProps(OInvDsgnTargBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -215,7 +215,7 @@ Partial Public Class Form52
 
         SyncTargDsgnBoxes.Add(SyncTargDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(SyncTargDsgnBox00, namePrefix & digits, "", parentBox, New Point(leftX, newTop))
@@ -251,7 +251,7 @@ Partial Public Class Form52
             loopPar = .Parent
         End With
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             outNumStr = Format(i, "#")
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
@@ -273,7 +273,7 @@ Partial Public Class Form52
 
         MDsgnBoxes.Add(MDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempText16 = createTextBoxProps(MDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -301,7 +301,7 @@ Partial Public Class Form52
         End With
 
         MODEDsgnBoxes.Add(MODEDsgnBox00)
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(MODEDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -327,7 +327,7 @@ Partial Public Class Form52
 
         OINVDsgnBoxes.Add(OINVDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCheck16 = createCheckBoxProps(OINVDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -350,7 +350,7 @@ Partial Public Class Form52
 
         FoutCalcBoxes.Add(FoutCalcBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempText16 = createTextBoxProps(FoutCalcBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -384,7 +384,7 @@ Partial Public Class Form52
 
         SRQENDsgnBoxes.Add(SRQENDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCheck16 = createCheckBoxProps(SRQENDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -412,7 +412,7 @@ Partial Public Class Form52
 
         PDDsgnBoxes.Add(PDDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(PDDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -437,7 +437,7 @@ Partial Public Class Form52
 
         DDELDsgnBoxes.Add(DDELDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempText16 = createTextBoxProps(DDELDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -465,7 +465,7 @@ Partial Public Class Form52
 
         ADELDsgnBoxes.Add(ADELDsgnBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempCombo16 = createComboBoxProps(ADELDsgnBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))
@@ -492,7 +492,7 @@ Partial Public Class Form52
 
         TdCalcBoxes.Add(TdCalcBox00)
 
-        For i = 1 To 10 + 0
+        For i = 1 To devConst.MAXOUTPUT
             digits = Format(i, "0#")
             newTop = topY + (i * (24))
             tempText16 = createTextBoxProps(TdCalcBox00, namePrefix & digits, "", loopPar, New Point(leftX, newTop))

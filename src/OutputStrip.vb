@@ -264,7 +264,7 @@ Public Class OutputStrip
                 tmpByte = CUInt(myForm52.toDec(DDELBox.Text, False)) + KeyUpDn
                 ' DDEL is clamped to 0..4095. For example, 0 with Down becomes -1 and is clamped
                 ' to 0.
-                tmpByte = CUInt(myForm52.limit(tmpByte, CUShort(0), CUShort(4095)))
+                tmpByte = CUInt(myForm52.limit(tmpByte, devConst.DDELMIN, devConst.DDELMAX))
                 .AutoWrite = commPart
                 .DDEL(pOutNum) = tmpByte
             End If
@@ -541,7 +541,7 @@ Public Class OutputStrip
                 tmpInt = myForm52.toDec(MToolStripTextBox.Text, False) + KeyUpDn
                 ' M is clamped to 1..4096. For example, "4096" followed by Up gives 4097, which is
                 ' clamped back to 4096.
-                tmpInt = CInt(myForm52.limit(tmpInt, CUShort(1), CUShort(4096)))
+                tmpInt = CInt(myForm52.limit(tmpInt, devConst.MMIN, devConst.MMAX))
                 ' The box then shows the M returned here, not the typed value. The stored MP and
                 ' MD are the pair this call settles on.
                 pM = dC.calcBestMDivs(CUShort(tmpInt), pMP, pMD)
@@ -679,16 +679,16 @@ Public Class OutputStrip
     ''' <remarks>This method is used to initialize the transfer between the OBDEREN6952
     ''' object and the controls for the output number.</remarks>
     Public Sub updateAllBoxes(ByVal readBox As Boolean, ByVal commPart As Boolean)
-        Dim lastaddr As Int16
+        Dim startAddr As Int16
         ' Setting controls below would otherwise fire their handlers and write values back while
         ' they are still being loaded.
         pSuspendEvents = True
         If Not readBox And commPart Then
             'Read ALL Registers at once
-            lastaddr = myRegs6952.MADDR(pOutNum)
+            startAddr = myRegs6952.MADDR(pOutNum)
             ' For a device read, the output's block of four registers starting at MADDR is read in
             ' one transfer first.
-            myRegs6952.readRegs(lastaddr, CByte(lastaddr + 4 - 1), False, True, True)
+            myRegs6952.readRegs(startAddr, CByte(startAddr + devConst.OUTPUTBYTES - 1), False, True, True)
         End If
 
         updateOINVBox(readBox, commPart)
@@ -705,10 +705,10 @@ Public Class OutputStrip
         updateMToolStrip(readBox, commPart)
         If readBox And commPart Then
             'Write ALL Registers at once
-            lastaddr = myRegs6952.MADDR(pOutNum)
+            startAddr = myRegs6952.MADDR(pOutNum)
             ' For a device write, the same four-register block is sent in one transfer after all
             ' controls have been copied.
-            myRegs6952.writeRegs(lastaddr, CByte(lastaddr + 4 - 1), False, True)
+            myRegs6952.writeRegs(startAddr, CByte(startAddr + devConst.OUTPUTBYTES - 1), False, True)
         End If
 
         pSuspendEvents = False

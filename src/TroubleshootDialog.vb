@@ -88,7 +88,7 @@ Public Class TroubleshootDialog
         ' System Tab" messages.
         dS.FrefMHz = Form52.settings.FrefSysMHz
         With Form52.Regs6952
-            .readRegs(0, 56, False, True, False)
+            .readRegs(0, devConst.ROLLREG, False, True, False)
             .AutoRead = False
             ' R and N are taken from the registers just read, so CalcAll works on the chip's
             ' values.
@@ -158,7 +158,6 @@ Public Class TroubleshootDialog
     End Function
 
     Private Function commCheck() As Boolean
-        Dim allGood As Boolean = False
         ' VB upper bounds are inclusive, so (4, 1) gives five rows for the five comm boxes and two
         ' columns for pass and fail.
         Dim msgStr(4, 1) As String
@@ -185,7 +184,7 @@ Public Class TroubleshootDialog
             If Not fillText(msgStr, commBoxes, 1, .EnComm) Then Exit Function
 
             'Try to read from the DC590 and the OBDEREN694x, if not -> Exit Sub
-            readNum = Form52.Regs6952.readRegs(0, 56, False, False, False)
+            readNum = Form52.Regs6952.readRegs(0, devConst.ROLLREG, False, False, False)
             ' readRegs return codes split the result: -1 and -2 fail the interface-board row, -3
             ' fails the chip-board row, and any other value passes both.
             If Not fillText(msgStr, commBoxes, 2, readNum <> -1 And readNum <> -2) Then Exit Function
@@ -198,7 +197,7 @@ Public Class TroubleshootDialog
             ' differs from it. A uniform 0 or 255 across all read registers is treated as an
             ' unpowered chip. Any other first value passes at once.
             If readByte = 255 Or readByte = 0 Then
-                For i = 1 To 56
+                For i = 1 To devConst.ROLLREG
                     If .regs(i) <> readByte Then
                         readAllFlag = True
                         Exit For
@@ -211,13 +210,12 @@ Public Class TroubleshootDialog
             'If the OBDEREN694x is not powered or the board is not connected, then Exit Sub.
             If Not fillText(msgStr, commBoxes, 4, readAllFlag) Then Exit Function
         End With
-        allGood = True
-        Return allGood
+        Return True
     End Function
 
     Private Function freqPlanCheck(ByVal dS As settings.settingsClass) As Boolean
         Dim msgStr(1, 3) As String
-        Dim Fvco As Double
+        Dim Fpfd As Double
         Dim goodFreq As Boolean = False
         msgStr(0, 0) = "OK. Fref and Fpfd in range (Fref given in System Tab)."
         msgStr(0, 1) = "Fref out of range."
@@ -237,12 +235,11 @@ Public Class TroubleshootDialog
             Return goodFreq
         End If
 
-        ' The value held here is the phase-detector frequency from CalcFpfdMHz, not the VCO
-        ' frequency.
-        Fvco = CDbl(dS.CalcFpfdMHz)
+        ' The phase-detector frequency from CalcFpfdMHz.
+        Fpfd = CDbl(dS.CalcFpfdMHz)
         ' Fpfd must lie between 0.001 and 167 MHz. Out of range shows column 2, the same message
         ' as R = 0.
-        If Form52.oobTest(Fvco, 0.001, 167) Then
+        If Form52.oobTest(Fpfd, devConst.FPFDMINMHZ, devConst.FPFDMAXMHZ) Then
             fillText(msgStr, freqBoxes, 0, False, 2)
             Return goodFreq
         End If

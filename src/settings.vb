@@ -404,8 +404,7 @@ Public Module settings
         End Property
 
         Public Function CalcVCOLm() As Double
-            Dim VCOLoff As Double = 20 * Math.Log10(Me.CalcFvcoMHz / Me.VCOparamsA(PartIndex).Freq0Lm)
-            Return Me.VCOparamsA(PartIndex).LmDBc + VCOLoff
+            Return Me.VCOparamsA(PartIndex).LmDBc + 20 * Math.Log10(Me.CalcFvcoMHz / Me.VCOparamsA(PartIndex).Freq0Lm)
 
         End Function
         Public Function CalcOutLm(ByVal index As Short) As Double
@@ -429,8 +428,7 @@ Public Module settings
                 D_D0 = 10 ^ -15 * (LmOutN(i) * tmp ^ 4 + LmOutM(i) * tmp ^ 3 + LmOutO(i) * tmp ^ 2 + LmOutP(i) * tmp + LmOutQ(i))
             End If
 
-            tmp = dB20(D_D0 * Math.PI * Math.Sqrt(2 * Me.CalcFoutMHz(index) * 10 ^ 6))
-            Return tmp
+            Return dB20(D_D0 * Math.PI * Math.Sqrt(2 * Me.CalcFoutMHz(index) * 10 ^ 6))
 
 
         End Function
@@ -448,9 +446,7 @@ Public Module settings
         End Property
         Public ReadOnly Property LmNorm1f() As Double
             Get
-                Dim tmp As Double
-                tmp = Me.LmNorm1fBase + Me.LmNorm - Me.LmNormIntBase
-                Return tmp
+                Return Me.LmNorm1fBase + Me.LmNorm - Me.LmNormIntBase
             End Get
         End Property
         Public Property FlDrv(ByVal index As Short) As Byte
@@ -503,7 +499,7 @@ Public Module settings
                         Case 1 To 31
                             Idsync += 3
                             Idig += 3
-                        Case 32 To 63
+                        Case 32 To ADELMAX
                             Idsync += 4.7
                             Idig += 4.7
                     End Select
@@ -911,14 +907,14 @@ Public Module settings
 
                 sOut = My.Computer.FileSystem.OpenTextFileWriter(form.FileName, False)
                 headerStr = "# All values in Hexadecimal" & ControlChars.NewLine & tmp
-                headerStr = headerStr & "# Register values from 0x00 to " & String.Format("0x{0:x2}:", &H38) & ControlChars.NewLine & "#"
+                headerStr = headerStr & "# Register values from 0x00 to " & String.Format("0x{0:x2}:", ROLLREG) & ControlChars.NewLine & "#"
                 sOut.WriteLine(headerStr)
 
                 With Regs6952
                     .AutoRead = False
                     registerStr = String.Format("0x{0:x2}", .regs(0))
 
-                    For i = 1 To 56
+                    For i = 1 To ROLLREG
                         registerStr = registerStr & String.Format(", 0x{0:x2}", .regs(i))
                     Next
                     sOut.WriteLine(registerStr)
@@ -926,7 +922,7 @@ Public Module settings
 
                     headerStr = ControlChars.NewLine & tmp & "# Addr " & ControlChars.Tab & "Value" & ControlChars.NewLine & "#"
                     sOut.WriteLine(headerStr)
-                    For i = 0 To &H38
+                    For i = 0 To ROLLREG
                         headerStr = String.Format("0x{0:x2}", i) & " " & ControlChars.Tab
                         headerStr = headerStr & String.Format("0x{0:x2}", .regs(i))
                         sOut.WriteLine(headerStr)
@@ -981,7 +977,7 @@ Public Module settings
                             If .FiltParams.Length <= 4 Then .FiltParams = tmpSettings.FiltParams
                             initConstSettings(settings)
 
-                            For i = 0 To 56
+                            For i = 0 To ROLLREG
                                 regs6952.AutoWrite = False
                                 regs6952.regs(i) = .Regs(i)
                             Next
@@ -1036,7 +1032,7 @@ Public Module settings
         Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter 'declares a new BinaryFormatter instance
         Dim s As FileStream = Nothing
         Dim i As Integer
-        For i = 0 To 56
+        For i = 0 To ROLLREG
             regs6952.AutoRead = False
             settings.Regs(i) = regs6952.regs(i)
         Next
