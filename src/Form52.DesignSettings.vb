@@ -68,8 +68,7 @@ Partial Public Class Form52
             ' The output index comes from the last two characters of the control name, so every
             ' handled control must be named with a two-digit suffix 00..10. Val gives 0 for a
             ' suffix that is not numeric.
-            Dim senderintstr As String = Strings.Right(senderstr, 2)
-            Dim senderint As Int16 = Val(senderintstr)
+            Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
             updateADlyTargDsgnBox(senderint)
         End If
     End Sub
@@ -107,8 +106,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As CheckBox = CType(sender, CheckBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         updateOInvDsgnTargBox(senderint)
     End Sub
     Private Sub updateOInvDsgnTargBox(ByVal index As Int16, Optional ByVal getSetting As Boolean = False)
@@ -125,8 +123,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As ComboBox = CType(sender, ComboBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         updateSyncTargDsgnBox(senderint)
         ' The digital delay box is refreshed after the sync change because its enabled state comes
         ' from DEL_Enabled, which reads SyncTarg.
@@ -142,7 +139,7 @@ Partial Public Class Form52
         With SyncTargDsgnBoxes(index)
             Dim update As Boolean = False
             Select Case settings.OutTypeTarg(index)
-                Case 0
+                Case OutType.CLOCK
                     ' The item list is rebuilt only when it no longer matches the list for the
                     ' current output type. Rebuilding clears the selection, so the old index is
                     ' carried over where it still fits.
@@ -151,19 +148,19 @@ Partial Public Class Form52
                         .Enabled = True
                         NewList = dC.DSGNSYNCLIST0
                     End If
-                Case 1
+                Case OutType.JESDCLOCK
                     If .Items(0) <> dC.DSGNSYNCLIST1(0) Or (.Items.Count <> dC.DSGNSYNCLIST1.Length) Then
                         update = True
                         .Enabled = True
                         NewList = dC.DSGNSYNCLIST1
                     End If
-                Case 2
+                Case OutType.JESDSYSREF
                     If .Items(0) <> dC.DSGNSYNCLIST2(0) Then
                         update = True
                         .Enabled = True
                         NewList = dC.DSGNSYNCLIST2
                     End If
-                Case 3
+                Case OutType.PASSTHRU
                     ' A type-3 output offers only "passthru", and the box is disabled so it cannot
                     ' be changed.
                     If .Items(0) <> "passthru" Then
@@ -173,12 +170,12 @@ Partial Public Class Form52
                     End If
             End Select
             If update Then
-                Dim convt As Int16 = .SelectedIndex
+                Dim previousIndex As Int16 = .SelectedIndex
                 .Items.Clear()
                 .Items.AddRange(NewList)
                 ' A previous index past the end of the new list falls back to 0. An index of -1
                 ' (nothing selected) also passes this test, and it is reapplied as is.
-                If convt < .Items.Count Then .SelectedIndex = convt Else .SelectedIndex = 0
+                If previousIndex < .Items.Count Then .SelectedIndex = previousIndex Else .SelectedIndex = 0
             End If
             If getSetting Then
                 .SelectedIndex = settings.SyncTarg(index)
@@ -195,12 +192,12 @@ Partial Public Class Form52
         updateADlyTargUnitBox(getSetting)
         ' Output types for all 11 outputs (0..10) are set first, because the sync list and the
         ' delay enable read settings.OutTypeTarg.
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updateOutTypeDsgnBox(i, getSetting)
         Next
         updatePairDsgnBoxesItems(getSetting)
 
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updatePairDsgnBox(i, getSetting)
             updateSyncTargDsgnBox(i, getSetting)
             updateFoutTargDsgnBox(i, getSetting)
@@ -238,7 +235,7 @@ Partial Public Class Form52
         Else
             R = toDec(RDsgnBox.Text, False)
             ' R is clamped to 1..1023. For example, "0" becomes 1 and "2000" becomes 1023.
-            R = Int(limit(R, 1US, 1023US))
+            R = Int(limit(R, devConst.RMIN, devConst.RMAX))
             ' The bandwidth tool strip is refreshed only when R actually changes, and never while
             ' events are suspended (for example during a bulk load).
             If settings.R <> R Then
@@ -271,7 +268,7 @@ Partial Public Class Form52
         Else
             N = toDec(NDsgnBox.Text, False)
             ' N is clamped to 1..65535 and, unlike R, is written back even when unchanged.
-            N = Int(limit(N, 1US, 65535US))
+            N = Int(limit(N, devConst.NDMIN, devConst.NDMAX))
             settings.N = N
         End If
         NDsgnBox.Text = Format(N, "###0")
@@ -287,8 +284,7 @@ Partial Public Class Form52
         If run Then
             Dim senderinfo As TextBox = CType(sender, TextBox)
             Dim senderstr As String = senderinfo.Name
-            Dim senderintstr As String = Strings.Right(senderstr, 2)
-            Dim senderint As Int16 = Val(senderintstr)
+            Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
             updateMDsgnBox(senderint)
             updateCalcFreqs()
         End If
@@ -310,7 +306,7 @@ Partial Public Class Form52
                 If tmp.Length > 0 AndAlso tmp.Chars(0) = Chr(247) Then tmp = Mid(tmp, 2)
                 newMD = toDec(tmp, False)
                 ' The divide is clamped to 1..4096 before the best divider pair is searched.
-                newMD = limit(newMD, 1US, 4096US)
+                newMD = limit(newMD, devConst.MMIN, devConst.MMAX)
                 ' The requested divide may not be reachable, so calcBestMDivs picks an MP/MD pair
                 ' and returns the divide it gives. That returned value, not the typed one, is what
                 ' gets shown.
@@ -322,7 +318,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updateMDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10 Step 1
+        For i = 0 To devConst.MAXOUTPUT Step 1
             updateMDsgnBox(i, getSetting)
         Next
     End Sub
@@ -331,8 +327,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As ComboBox = CType(sender, ComboBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         ' The mouse click reaches this handler with mouse arguments. On that click the long
         ' descriptive list is loaded for the open dropdown. Closing the dropdown commits the
         ' choice, and updateMODEDsgnBox then swaps back to the short labels.
@@ -377,7 +372,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updateMODEDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updateMODEDsgnBox(i, getSetting)
         Next
     End Sub
@@ -385,8 +380,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As CheckBox = CType(sender, CheckBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         updateOINVDsgnBox(senderint)
     End Sub
     Private Sub updateOINVDsgnBox(ByVal index As Int16, Optional ByVal getSetting As Boolean = False)
@@ -404,7 +398,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updateOINVDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updateOINVDsgnBox(i, getSetting)
         Next
     End Sub
@@ -412,8 +406,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As CheckBox = CType(sender, CheckBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         updateSRQENDsgnBox(senderint)
         ' DDEL is enabled only while SRQEN is 1, so toggling this box must refresh it.
         updateDDELDsgnBox(senderint)
@@ -433,7 +426,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updateSRQENDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updateSRQENDsgnBox(i, getSetting)
         Next
     End Sub
@@ -442,8 +435,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As ComboBox = CType(sender, ComboBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         If e.GetType.Equals(GetType(MouseEventArgs)) Then
             With PDDsgnBoxes(senderint)
                 .Items.Clear()
@@ -480,7 +472,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updatePDDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updatePDDsgnBox(i, getSetting)
         Next
     End Sub
@@ -495,8 +487,7 @@ Partial Public Class Form52
         If run Then
             Dim senderinfo As TextBox = CType(sender, TextBox)
             Dim senderstr As String = senderinfo.Name
-            Dim senderintstr As String = Strings.Right(senderstr, 2)
-            Dim senderint As Int16 = Val(senderintstr)
+            Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
             updateDDELDsgnBox(senderint)
             updateCalcFreqs()
         End If
@@ -511,7 +502,7 @@ Partial Public Class Form52
         Else
             newDDEL = toDec(DDELDsgnBoxes(index).Text, False)
             ' For example, 5000 is stored as 4095.
-            newDDEL = Int(limit(newDDEL, 0US, 4095US))
+            newDDEL = Int(limit(newDDEL, devConst.DDELMIN, devConst.DDELMAX))
             settings.DDEL(index) = newDDEL
         End If
         With DDELDsgnBoxes(index)
@@ -525,7 +516,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updateDDELDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updateDDELDsgnBox(i, getSetting)
         Next
     End Sub
@@ -534,8 +525,7 @@ Partial Public Class Form52
         If SuspendEvents Then Exit Sub
         Dim senderinfo As ComboBox = CType(sender, ComboBox)
         Dim senderstr As String = senderinfo.Name
-        Dim senderintstr As String = Strings.Right(senderstr, 2)
-        Dim senderint As Int16 = Val(senderintstr)
+        Dim senderint As Int16 = Val(Strings.Right(senderstr, 2))
         If e.GetType.Equals(GetType(MouseEventArgs)) Then
             With ADELDsgnBoxes(senderint)
                 ' The long list replaces the items and clears the selection. The earlier index is
@@ -582,7 +572,7 @@ Partial Public Class Form52
     End Sub
     Private Sub updateADELDsgnBoxes(Optional ByVal getSetting As Boolean = False)
         Dim i As Int16
-        For i = 0 To 10
+        For i = 0 To devConst.MAXOUTPUT
             updateADELDsgnBox(i, getSetting)
         Next
     End Sub

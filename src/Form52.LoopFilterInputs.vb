@@ -512,9 +512,7 @@ Partial Public Class Form52
     Private Sub CalcFreqUpdateButton_Click(sender As Object, e As EventArgs) Handles CalcFreqUpdateButton.Click
         With settings
             ' The design, sim-tab and plot steps run only when SuggestButton_Click returns False.
-            Dim x = SuggestButton_Click(Nothing, Nothing, False)
-
-            If Not x Then
+            If Not SuggestButton_Click(Nothing, Nothing, False) Then
                 OptBWToolStripTextBox_DoubleClick(Nothing, Nothing)
                 LoopDesignButton.PerformClick()
                 LoopDesignSimTab.SelectTab(SimTabPage)
@@ -529,7 +527,7 @@ Partial Public Class Form52
 
         Dim indx As Byte = settings.PartIndex
         Dim BBstring As String = ""
-        Dim maxFpfd, calcFvco, calcFout As Decimal
+        Dim calcFpfd, calcFvco, calcFout As Decimal
         Dim oobFont, normalFont As Font
 
         ' Both fonts are regular, so out-of-range values are marked only by red text.
@@ -540,10 +538,10 @@ Partial Public Class Form52
         ' Parts without the synthesizer have no PFD, and the VCO box shows the input frequency
         ' instead.
         If settings.is52 Then
-            maxFpfd = settings.CalcFpfdMHz
+            calcFpfd = settings.CalcFpfdMHz
             calcFvco = settings.CalcFvcoMHz
         Else
-            maxFpfd = 0
+            calcFpfd = 0
             calcFvco = settings.FinMHz
         End If
 
@@ -551,9 +549,9 @@ Partial Public Class Form52
 
         With FpfdCalcBox
             If settings.is52 Then
-                .Text = selectUnits(maxFpfd, 8, BBstring)
+                .Text = selectUnits(calcFpfd, 8, BBstring)
                 ' When oobTest returns True for the 0 to 167 MHz range, the box turns red.
-                If oobTest(maxFpfd, 0, 167) Then
+                If oobTest(calcFpfd, 0, devConst.FPFDMAXMHZ) Then
                     .Font = oobFont
                     .ForeColor = Color.Red
                 Else
@@ -608,7 +606,7 @@ Partial Public Class Form52
 
         ' There are eleven outputs, 0 to 10, so FoutCalcBoxes and TdCalcBoxes must each hold at
         ' least 11 boxes.
-        For j As Int16 = 0 To 10                        ' for each postscaler
+        For j As Int16 = 0 To devConst.MAXOUTPUT        ' for each postscaler
             Dim Pcalcbox As TextBox
             Pcalcbox = FoutCalcBoxes(j)
             calcFout = settings.CalcFoutMHz(j)

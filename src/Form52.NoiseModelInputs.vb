@@ -49,7 +49,6 @@ Partial Public Class Form52
     End Sub
     Private Sub updateVCO1fBox(Optional part As Short = -1)
         Dim f1f As Double
-        Dim val As String
         With VCO1fBox
             .Enabled = Not settings.UseVCONoise
 
@@ -70,8 +69,7 @@ Partial Public Class Form52
             ' for 4000 ms as a warning. Otherwise the warning is cleared.
             If f1f >= settings.VCOparamsA(part).LmOffsetKHz Then
                 ToolTipCPActive.Active = True
-                val = ToolTipCP.GetToolTip(VCO1fBox)
-                ToolTipCPActive.Show(val, VCO1fBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(VCO1fBox), VCO1fBox, 20, -85, 4000)
             Else
                 ToolTipCPActive.Active = False
                 ToolTipCPActive.SetToolTip(VCO1fBox, "")
@@ -126,7 +124,6 @@ Partial Public Class Form52
     End Sub
     Private Sub updateVCOFoffsetBox(Optional part As Short = -1)
         Dim offsetF As Double
-        Dim val As String
         With VCOFoffsetBox
             .Enabled = Not settings.UseVCONoise
 
@@ -146,8 +143,7 @@ Partial Public Class Form52
             ' not on this box.
             If offsetF <= settings.VCOparamsA(part).Freq1fKHz Then
                 ToolTipCPActive.Active = True
-                val = ToolTipCP.GetToolTip(VCO1fBox)
-                ToolTipCPActive.Show(val, VCO1fBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(VCO1fBox), VCO1fBox, 20, -85, 4000)
             Else
                 ToolTipCPActive.Active = False
                 ToolTipCPActive.SetToolTip(VCO1fBox, "")
@@ -248,7 +244,6 @@ Partial Public Class Form52
     ''' </summary>
     Private Sub updateRef1fBox(Optional ByVal getSettings As Boolean = False)
         Dim f1f As Double
-        Dim val As String
         With Ref1fBox
             .Enabled = Not settings.UseRefNoise
             If getSettings Then
@@ -263,8 +258,7 @@ Partial Public Class Form52
             ' The same 1/f against offset warning as for the VCO, shown on Ref1fBox.
             If f1f >= settings.REFparams.LmOffsetKHz Then
                 ToolTipCPActive.Active = True
-                val = ToolTipCP.GetToolTip(Ref1fBox)
-                ToolTipCPActive.Show(val, Ref1fBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(Ref1fBox), Ref1fBox, 20, -85, 4000)
             Else
                 ToolTipCPActive.Active = False
                 ToolTipCPActive.SetToolTip(Ref1fBox, "")
@@ -321,7 +315,6 @@ Partial Public Class Form52
     End Sub
     Private Sub updateRefFoffsetBox(Optional ByVal getSettings As Boolean = False)
         Dim offsetF As Double
-        Dim val As String
         With RefFoffsetBox
             .Enabled = Not settings.UseRefNoise
             If getSettings Then
@@ -336,8 +329,7 @@ Partial Public Class Form52
             ' The same check from the offset side, shown on Ref1fBox.
             If offsetF <= settings.REFparams.Freq1fKHz Then
                 ToolTipCPActive.Active = True
-                val = ToolTipCP.GetToolTip(Ref1fBox)
-                ToolTipCPActive.Show(val, Ref1fBox, 20, -85, 4000)
+                ToolTipCPActive.Show(ToolTipCP.GetToolTip(Ref1fBox), Ref1fBox, 20, -85, 4000)
             Else
                 ToolTipCPActive.Active = False
                 ToolTipCPActive.SetToolTip(Ref1fBox, "")
@@ -402,24 +394,24 @@ Partial Public Class Form52
     ''' </summary>
     Private Sub stuffRefParams()
         Static RefTabPage, VCOParamsTabPage As TabPage
-        Static f0ref As Short
+        Static pageIndex As Short
 
         With DesignTabControl.TabPages
             If RefTabPage Is Nothing Then
                 RefTabPage = .Item("RefTabPage")
-                f0ref = .IndexOf(RefTabPage)
+                pageIndex = .IndexOf(RefTabPage)
             End If
             If VCOParamsTabPage Is Nothing Then
                 VCOParamsTabPage = .Item("VCOParamsTabPage")
-                ' f0ref ends up as the VCO tab's index, so both pages go back at that position.
+                ' pageIndex ends up as the VCO tab's index, so both pages go back at that position.
                 ' Ref is inserted first and VCO at the same index after it, which leaves VCO ahead
                 ' of Ref.
-                f0ref = .IndexOf(VCOParamsTabPage)
+                pageIndex = .IndexOf(VCOParamsTabPage)
             End If
 
             If settings.is52 Then
-                If Not .Contains(RefTabPage) Then .Insert(f0ref, RefTabPage)
-                If Not .Contains(VCOParamsTabPage) Then .Insert(f0ref, VCOParamsTabPage)
+                If Not .Contains(RefTabPage) Then .Insert(pageIndex, RefTabPage)
+                If Not .Contains(VCOParamsTabPage) Then .Insert(pageIndex, VCOParamsTabPage)
 
                 ' The check box runs first because every Ref box below sets Enabled from
                 ' UseRefNoise, which this call may clear.
@@ -568,7 +560,7 @@ Partial Public Class Form52
         ' Only outputs of type 2 take a pair partner, and the choices offered are the outputs of
         ' type 1.
         otype = settings.OutTypeTarg(index)
-        If otype = 2 Then
+        If otype = OutType.JESDSYSREF Then
             PairDsgnBoxes(index).Enabled = True
         Else
             PairDsgnBoxes(index).Enabled = False
@@ -600,8 +592,8 @@ Partial Public Class Form52
         Dim selected As Object
 
         With settings
-            For i As Byte = 0 To 10
-                If .OutTypeTarg(i) = 1 Then List.Add(Format(i))
+            For i As Byte = 0 To devConst.MAXOUTPUT
+                If .OutTypeTarg(i) = OutType.JESDCLOCK Then List.Add(Format(i))
             Next
         End With
 
@@ -613,7 +605,7 @@ Partial Public Class Form52
             itemsEmpty = True
         End If
 
-        For i As Byte = 0 To 10
+        For i As Byte = 0 To devConst.MAXOUTPUT
             With PairDsgnBoxes(i)
                 If itemsEmpty Then
                     ' With no type-1 output the lists are only cleared, and PairTarg keeps its

@@ -28,7 +28,7 @@ Partial Public Class Form52
     ''' is chosen. Example: Fref 100 and Fvco 1000 give R 1, N 10.
     ''' </summary>
     Private Function findRN(ByRef Fref As Double, ByRef Fvco As Double, ByRef R As UInteger, ByRef N As UInteger, forceR1 As Boolean, ByRef msgStr As String) As Boolean
-        Dim tmpN As Double
+        Dim tmpFpfd As Double
         Dim Npfd As Integer
         Dim Fpfd_min As Double = 1000000000
         Dim tmpR As Integer = 0
@@ -40,13 +40,13 @@ Partial Public Class Form52
         ' Check for R & N needing to be iterated
         If N = 0 And R = 0 Then
             ' Find both R and N
-            For tmpR = 1 To 1023
-                tmpN = Fref / tmpR
-                If Not oobTest(tmpN, 0.001, 167) Then
+            For tmpR = devConst.RMIN To devConst.RMAX
+                tmpFpfd = Fref / tmpR
+                If Not oobTest(tmpFpfd, devConst.FPFDMINMHZ, devConst.FPFDMAXMHZ) Then
                     ' Rounding half up and then clamping to 1..65535 keeps N in range even for a
                     ' very high Fvco. The tolerance test then rejects a clamped N that misses.
-                    Npfd = limit(Int((Fvco / tmpN) + 0.5), CUShort(1), CUShort(65535))
-                    Fcalc = tmpN * Npfd
+                    Npfd = limit(Int((Fvco / tmpFpfd) + 0.5), devConst.NDMIN, devConst.NDMAX)
+                    Fcalc = tmpFpfd * Npfd
                     ' 1/10000 is a 100 ppm tolerance: for Fvco 1000 the product must fall within
                     ' 999.9 to 1000.1.
                     If Abs(Fcalc / Fvco - 1) <= 1 / 10000 Then ' See if Fpfd with current N yields correct Fref
@@ -62,12 +62,12 @@ Partial Public Class Form52
             Return True
         ElseIf R > 0 And N = 0 Then
             ' Find N
-            tmpN = Fref / R
+            tmpFpfd = Fref / R
             ' N is not clamped here. The range check in the ElseIf below rejects values outside
             ' 1..65535.
-            Npfd = Int((Fvco / tmpN) + 0.5)
-            Fcalc = tmpN * Npfd
-            If oobTest(tmpN, 0.001, 167) Then
+            Npfd = Int((Fvco / tmpFpfd) + 0.5)
+            Fcalc = tmpFpfd * Npfd
+            If oobTest(tmpFpfd, devConst.FPFDMINMHZ, devConst.FPFDMAXMHZ) Then
                 If forceR1 Then
                     Dim iterStr As String = ""
                     iterR = R
@@ -89,7 +89,7 @@ Partial Public Class Form52
                     "Try increasing R or decreasing Fref."
                 End If
                 Return True
-            ElseIf oobTest(Npfd, 1, 65535) Or (Abs(Fcalc / Fvco - 1) > 1 / 10000) Then
+            ElseIf oobTest(Npfd, devConst.NDMIN, devConst.NDMAX) Or (Abs(Fcalc / Fvco - 1) > 1 / 10000) Then
                 If forceR1 Then
                     Dim iterStr As String = ""
                     iterR = R
@@ -116,10 +116,10 @@ Partial Public Class Form52
             End If
         Else
             ' Find R (R not valid if Fpfd too large)
-            tmpN = Fvco / N
+            tmpFpfd = Fvco / N
             ' With N fixed, Fpfd is Fvco / N, and it must be within 0.001..167 before any R is
             ' tried.
-            If oobTest(tmpN, 0.001, 167) Then
+            If oobTest(tmpFpfd, devConst.FPFDMINMHZ, devConst.FPFDMAXMHZ) Then
                 msgStr = "Fpfd too high (N set too low)." & StrDup(2, vbCrLf) & _
                 "Try increasing N."
                 Return True
@@ -128,11 +128,11 @@ Partial Public Class Form52
                     tmpR = R
                 Else
                     ' Find R via brute force (internal divide)
-                    tmpR = Int((Fref / tmpN) + 0.5)
+                    tmpR = Int((Fref / tmpFpfd) + 0.5)
                 End If
-                tmpN = Fref / tmpR
-                Fcalc = tmpN * N
-                If oobTest(tmpR, 1, 1023) Then
+                tmpFpfd = Fref / tmpR
+                Fcalc = tmpFpfd * N
+                If oobTest(tmpR, devConst.RMIN, devConst.RMAX) Then
                     If R > 0 Then
                         ' Solution for R is fixed and not valid
                         msgStr = "R = " & Format(tmpR, "") & " not allowed." & StrDup(2, vbCrLf) & _
@@ -144,7 +144,7 @@ Partial Public Class Form52
                         "Try manually setting R or changing N."
                         Return True
                     End If
-                ElseIf oobTest(tmpN, 0.001, 167) Then
+                ElseIf oobTest(tmpFpfd, devConst.FPFDMINMHZ, devConst.FPFDMAXMHZ) Then
                     ' Fpfd too high for best R solution found
                     msgStr = "Fpfd too high (poor R solution found)." & StrDup(2, vbCrLf) & _
                     "Try changing N."
@@ -186,14 +186,14 @@ Partial Public Class Form52
     End Function
 
     Private Function iterateFindRN(ByRef Fref As Double, ByRef Fvco As Double, ByRef R As UInteger, ByRef N As UInteger, forceR1 As Boolean, ByRef msgStr As String) As Boolean
-        Dim bestSolution As Boolean
+        Dim failed As Boolean
         Dim thres As Boolean = N > 0 ' Save original threshold
         ' Zeroing R sends findRN into a search: a full search when N is 0, or an R-only search
         ' when N is fixed. Neither path calls back here with R above 0, so the nesting stops at
         ' one level.
         R = 0 ' Start at Res
-        bestSolution = findRN(Fref, Fvco, R, N, forceR1, msgStr)
-        If Not bestSolution Then
+        failed = findRN(Fref, Fvco, R, N, forceR1, msgStr)
+        If Not failed Then
             msgStr = msgStr & StrDup(2, vbCrLf) & _
             "Best solution found is " & _
             "R = " & Format(R, "") & _
@@ -205,7 +205,7 @@ Partial Public Class Form52
             " or set" & vbCrLf & _
             "Fref = " & Format(Fref / R, "###.####") & " MHz."
         End If
-        Return bestSolution
+        Return failed
     End Function
 
     ' Return List of Factors of Input Number (1 is always included)
@@ -260,7 +260,7 @@ Partial Public Class Form52
         ' N is rounded half up, so Ftarg 2500 and Fpfd 10 give 250. A result outside 1..65535
         ' shows a message and returns -1, which callers must test for.
         N = Int((Ftarg / Fpfd) + 0.5)
-        If oobTest(N, 1, 65535) Then
+        If oobTest(N, devConst.NDMIN, devConst.NDMAX) Then
             Dim MsgBoxStr As String
             MsgBoxStr = "Solution for N not found (N = " & Format(N, "") & _
             " not allowed)." & StrDup(2, vbCrLf) & _
@@ -471,7 +471,7 @@ Partial Public Class Form52
             ' Output Mode
             ' Output Divider Value Bits (ODIV divider value is 1 when bits = 0)
             ' Digital and Analog Delay Bypass
-            For i As Int16 = 0 To 10
+            For i As Int16 = 0 To devConst.MAXOUTPUT
                 .SRQEN(i) = settings.SRQEN(i)
                 .PD(i) = settings.PD(i)
                 .MP(i) = settings.MP(i)
@@ -546,7 +546,7 @@ Partial Public Class Form52
             ' Output Mode
             ' Output Divider Value Bits (ODIV divider value is 1 when bits = 0)
             ' Digital and Analog Delay Bypass
-            For i As Int16 = 0 To 10
+            For i As Int16 = 0 To devConst.MAXOUTPUT
                 settings.SRQEN(i) = .SRQEN(i)
                 settings.PD(i) = .PD(i)
 

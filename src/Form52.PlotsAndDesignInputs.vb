@@ -89,7 +89,7 @@ Partial Public Class Form52
         Dim bIsCursorSet As New Boolean
         Dim left As Boolean = False
         Dim middle As Boolean = False
-        Dim bIsEtchSim As New Boolean
+        Dim bIsSweepHit As New Boolean
 
         ' This runs on MouseDown despite its name, so the cursor moves on press, not release.
         middle = e.Button = MouseButtons.Middle
@@ -132,7 +132,7 @@ Partial Public Class Form52
                             ' band reads as 0 to 0 and is skipped by the dYmin <> dYmax test. The
                             ' first matching sweep in series order wins.
                             If dY >= dYmin And dY <= dYmax And dYmin <> dYmax Then
-                                bIsEtchSim = True
+                                bIsSweepHit = True
                                 Exit For
                             End If
                         End With
@@ -141,7 +141,7 @@ Partial Public Class Form52
                     ' When no sweep matched, the loop leaves iScp equal to iSweeps, which is the
                     ' marker series. The flag decides which series to snap to, and an unmatched
                     ' click snaps to sweep 0.
-                    If bIsEtchSim = True Then
+                    If bIsSweepHit = True Then
                         ' If the chosen sweep has fewer than two points, dX becomes NaN, and a
                         ' left click then clears the X cursor.
                         dX = findXvalDataPoint(dX, oscChart.Series(iScp))
@@ -500,10 +500,10 @@ Partial Public Class Form52
 
     End Function
     Private Sub updateFoutTargDsgnBoxes(Optional ByVal getSettings As Boolean = False)
-        Dim part As Short
+        Dim index As Short
         ' This refreshes all eleven target boxes, indices 0 through 10.
-        For part = 0 To 10
-            updateFoutTargDsgnBox(part, getSettings)
+        For index = 0 To devConst.MAXOUTPUT
+            updateFoutTargDsgnBox(index, getSettings)
         Next
     End Sub
 

@@ -322,7 +322,7 @@ Partial Public Class Form52
         ' A divider from calcBestMDivs over 1-4096 is recorded only when it differs from the
         ' previous one, in first-seen order. The search below takes the first in-range entry for
         ' each output.
-        For I = 1 To 4096
+        For I = devConst.MMIN To devConst.MMAX
             currentM = dC.calcBestMDivs(I, 0, 0)
             If currentM <> prevM Then
                 tempList.Add(currentM)
@@ -335,7 +335,7 @@ Partial Public Class Form52
         'Thsi section provides tests that assure that some solutions are
         'possible.  The real tests for existence of solutions is in the main
         'code below.
-        For I = 0 To 10
+        For I = 0 To devConst.MAXOUTPUT
             If FoutMHz(I) > 0.0# Then
                 Flow = Math.Min(Flow, FoutMHz(I))
                 Fhigh = Math.Max(Fhigh, FoutMHz(I))
@@ -386,7 +386,7 @@ Partial Public Class Form52
         'check that all possible output frequencies lie withing the VCO's rang
         'That is, for every output frequency, is the highest possible divider ratio high enough
         'so that the VCO freq will meet the VCO's minimum frequency?
-        For I = 0 To 10
+        For I = 0 To devConst.MAXOUTPUT
             ' fail is used inverted here: it turns False when any output is out of range, which
             ' triggers the error below.
             If FoutMHz(I) > 0.0# And oobTest(CDbl(FoutMHz(I)), CDbl(temp), CDbl(tFvco)) Then
@@ -411,7 +411,7 @@ Partial Public Class Form52
             ' With no VCO frequency given, candidates come only from the first enabled output
             ' times each divider in Mvals. Any workable VCO frequency must be such a multiple of
             ' every output, so one output's multiples cover all candidates.
-            For I = 0 To 10
+            For I = 0 To devConst.MAXOUTPUT
                 If FoutMHz(I) > 0.0# Then
                     For Kvco1 = 0 To Mvals.Length - 1
                         mTest = Mvals(Kvco1)
@@ -446,7 +446,7 @@ Partial Public Class Form52
             temp = 0.0#
             Fvco = Fvco_List.Item(Kvco1)
             Array.Clear(testArray, 0, testArray.Length - 1)
-            For Kout = 0 To 10
+            For Kout = 0 To devConst.MAXOUTPUT
                 If CDbl(FoutMHz(Kout)) > 0.0# Then
                     testArray(Kout) = &HFFFFFFFFUI
                     For J = 0 To Mvals.Length - 1
@@ -609,13 +609,13 @@ Partial Public Class Form52
             End Select
 
             ' Disabled outputs (Fout = 0) get SRQEN 0 and PD 3, and MODE is left unchanged.
-            For K = 0 To 10
+            For K = 0 To devConst.MAXOUTPUT
                 If .FoutMHz(K) = 0.0# Then 'output disabled
                     .SRQEN(K) = 0
                     .PD(K) = 3
                 Else
                     Select Case .OutTypeTarg(K)
-                        Case 0, 1
+                        Case OutType.CLOCK, OutType.JESDCLOCK
                             .MODE(K) = 0
                             .PD(K) = 0
                             Select Case .SyncTarg(K)
@@ -629,7 +629,7 @@ Partial Public Class Form52
                                     .SRQEN(K) = 1
                                     leaderPresent = True
                             End Select
-                        Case 2 'Follower-Driver - PD set here
+                        Case OutType.JESDSYSREF 'Follower-Driver - PD set here
                             .SRQEN(K) = 1
                             .PD(K) = SRQPD
                             Select Case .SyncTarg(K)
@@ -703,11 +703,11 @@ Partial Public Class Form52
 
             'find Dmax (or designated delay leader)
             '(also compute Lmin assuming all outputs use Din delay differently)
-            For Ro = 0 To 10
+            For Ro = 0 To devConst.MAXOUTPUT
                 ' Only enabled follower-drivers (type 2) with SRQEN set contribute. DLmax is the
                 ' largest value settings returns for their paired outputs, and a follower-driver
                 ' with no pair (PairTarg < 0) stops the search.
-                If .FoutMHz(Ro) > 0.0# And .SRQEN(Ro) = 1 And .OutTypeTarg(Ro) = 2 Then
+                If .FoutMHz(Ro) > 0.0# And .SRQEN(Ro) = 1 And .OutTypeTarg(Ro) = OutType.JESDSYSREF Then
                     If .PairTarg(Ro) >= 0 Then 'has a driver as specified by the user
                         currentML = CShort(settings(.PairTarg(Ro)))
                         If currentML > DLmax Then
@@ -723,7 +723,7 @@ Partial Public Class Form52
                 End If
             Next
 
-            For Ro = 0 To 10
+            For Ro = 0 To devConst.MAXOUTPUT
                 If .FoutMHz(Ro) > 0.0# Then
                     If .ADELTarg(Ro) > 0.0# Then 'in VCO ps
                         Select Case .ADELTargUnit '0 period, 1 ps, 2 VCO phase cycles
@@ -753,10 +753,10 @@ Partial Public Class Form52
                         End Select
                         ' Types 1 and 2 are moved up by DLmax, and a type-2 output then subtracts
                         ' its own pair's value, so pairs line up against the largest one.
-                        If .OutTypeTarg(Ro) = 1 Or .OutTypeTarg(Ro) = 2 Then
+                        If .OutTypeTarg(Ro) = OutType.JESDCLOCK Or .OutTypeTarg(Ro) = OutType.JESDSYSREF Then
                             DDEL1(Ro) += DLmax
                         End If
-                        If .OutTypeTarg(Ro) = 2 Then
+                        If .OutTypeTarg(Ro) = OutType.JESDSYSREF Then
                             DDEL1(Ro) -= settings(.PairTarg(Ro))
                         End If
                         Select Case .FlDrv(Ro)
@@ -782,7 +782,7 @@ Partial Public Class Form52
             'Lmin = Max(-Dmin, -(DRmin + ML*DLmax)
             '    = MAX(-DDELMIN, -DDELp(M)Min)
             DDELmin = Math.Max(0, -DplusLmin)
-            For Ro = 0 To 10
+            For Ro = 0 To devConst.MAXOUTPUT
                 If DDEL1(Ro) >= 0 Then
                     DDEL1(Ro) += DDELmin
                     If .SyncMD = 0 AndAlso .FlDrv(Ro) <> 0 Then
@@ -800,7 +800,7 @@ Partial Public Class Form52
                 End If
                 ' Outputs still marked -1 are limited to 0 here, and every value goes through
                 ' limit with 0-4095.
-                .DDEL(Ro) = CInt(limit(DDEL1(Ro), CUShort(0), CUShort(4095)))
+                .DDEL(Ro) = CInt(limit(DDEL1(Ro), devConst.DDELMIN, devConst.DDELMAX))
             Next
         End With
         Return fail
