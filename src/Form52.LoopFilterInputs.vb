@@ -22,7 +22,7 @@ Partial Public Class Form52
     ''' With getSetting True the stored flag is copied into the check box; with False the check box
     ''' state is stored. Every update method here follows this pattern.
     ''' </summary>
-    Private Sub updateLKWINDsgnLockBox(Optional getSetting As Boolean = False) '   0A,28
+    Private Sub updateLKWINDsgnLockBox(Optional getSetting As Boolean = False)
         ' Flag: Loop Bandwidth Lock Box Checked
         If getSetting Then
             LKWINDsgnLockBox.Checked = settings.LKWIN_Lock
@@ -58,27 +58,27 @@ Partial Public Class Form52
         ' Events are suspended while controls are loaded from settings, so their handlers do not
         ' write half-loaded values back to settings.
         SuspendEvents = True
-        updateRDsgnBox(True)                                            ' 28D
-        updateNDsgnBox(True)                                            ' 23C
-        updateSRQMDDsgnBox(True)                                        ' 3659
-        updatePARSYNCDsgnBox(True)                                      ' 3881
-        updateSYSCTDsgnBox(True)                                        ' 3A3C
-        updateRAODsgnBox(True)                                          ' 3B65
-        updateSRQENDsgnBoxes(True)                                      ' 3594
-        updatePDDsgnBoxes(True)                                         ' 3735
-        updateMDsgnBoxes(True)                                          ' 37B6
-        updateMODEDsgnBoxes(True)                                       ' 378A
-        updateDDELDsgnBoxes(True)                                       ' 3605
-        updateADELDsgnBoxes(True)                                       ' 3631
-        updateOINVDsgnBoxes(True)                                       ' 3858
-        updateFILTRDsgnBox(True)                                        ' 3818
-        updateFILTVDsgnBox(True)                                        ' 39A3
-        updateLKWINDsngBox(True)                                        ' 3ABC/7
-        updateRDsgnLockBox(True)                                        ' 28C
-        updateNDsgnLockBox(True)                                        ' 23A
-        updateFILTRDsgnLockBox(True)                                    ' 3845
-        updateFILTVDsgnLockBox(True)                                    ' 39D8
-        updateLKWINDsgnLockBox(True)                                    ' 3ABC/7
+        updateRDsgnBox(True)
+        updateNDsgnBox(True)
+        updateSRQMDDsgnBox(True)
+        updatePARSYNCDsgnBox(True)
+        updateSYSCTDsgnBox(True)
+        updateRAODsgnBox(True)
+        updateSRQENDsgnBoxes(True)
+        updatePDDsgnBoxes(True)
+        updateMDsgnBoxes(True)
+        updateMODEDsgnBoxes(True)
+        updateDDELDsgnBoxes(True)
+        updateADELDsgnBoxes(True)
+        updateOINVDsgnBoxes(True)
+        updateFILTRDsgnBox(True)
+        updateFILTVDsgnBox(True)
+        updateLKWINDsngBox(True)
+        updateRDsgnLockBox(True)
+        updateNDsgnLockBox(True)
+        updateFILTRDsgnLockBox(True)
+        updateFILTVDsgnLockBox(True)
+        updateLKWINDsgnLockBox(True)
         updateSuggestChoiceBox(True)
         SuspendEvents = False
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class Form52
         checkBWFreq()
     End Sub
 
-    Private Sub updateIcpDsngBox(Optional getSetting As Boolean = False) '   2694
+    Private Sub updateIcpDsngBox(Optional getSetting As Boolean = False)
         ' find our settings
         With settings
             If getSetting Then
@@ -370,7 +370,7 @@ Partial Public Class Form52
         updateL1DsgnLockBox()
     End Sub
 
-    Private Sub updateL1DsgnLockBox(Optional getSetting As Boolean = False) '   2694
+    Private Sub updateL1DsgnLockBox(Optional getSetting As Boolean = False)
         If getSetting Then
             L1DsgnLockBox.Checked = settings.L1_Lock
         Else
@@ -681,7 +681,7 @@ Partial Public Class Form52
         PSync3v3CalcBox.Text = Format(pSync3v3, "#0")
         VIcpCalcBox.Text = Format(vIcp, "#0")
 
-        updateKvcoCalcBox() ' 6696
+        updateKvcoCalcBox()
 
         Me.ResumeLayout()
     End Sub
